@@ -1,0 +1,53 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents nudDaghigheh As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents PanelSaat As System.Windows.Forms.Panel
+    Friend WithEvents nudSaat As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents PanelTarikhShoro As System.Windows.Forms.Panel
+    Friend WithEvents PanelTekrar As System.Windows.Forms.Panel
+    Friend WithEvents chTekrarNaMahdood As System.Windows.Forms.CheckBox
+    Friend WithEvents comboTekrar As System.Windows.Forms.ComboBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents PanelPayanPayam As System.Windows.Forms.Panel
+    Friend WithEvents btnSabt As System.Windows.Forms.Button
+    Friend WithEvents tlpFehrestPayamha As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents PanelJostejooPayam As System.Windows.Forms.Panel
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents btnJostejooPayamha As System.Windows.Forms.Button
+    Friend WithEvents txtJostejoo As System.Windows.Forms.TextBox
+    Friend WithEvents lstPayamha As System.Windows.Forms.ListView
+    Friend WithEvents hMatnPayam As System.Windows.Forms.ColumnHeader
+    Friend WithEvents hSaat As System.Windows.Forms.ColumnHeader
+    Friend WithEvents hTarikhShoroe As System.Windows.Forms.ColumnHeader
+    Friend WithEvents hTarikhPayan As System.Windows.Forms.ColumnHeader
+    Friend WithEvents hTekrar As System.Windows.Forms.ColumnHeader
+    Friend WithEvents tlpAmalkardPayamha As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents lblDeleteAll As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblDelete As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblVirayesh As System.Windows.Forms.LinkLabel
+    Friend WithEvents llblDeleteMonghazy As System.Windows.Forms.LinkLabel
+    Friend WithEvents dtPayanPayam As SunCalendarJaws.DatePicker
+    Friend WithEvents dtShoroPayam As SunCalendarJaws.DatePicker
+    Friend WithEvents gbTanzimatMoallagh As System.Windows.Forms.GroupBox
+    Friend WithEvents btnTanzimatTaeydMoallagh As System.Windows.Forms.Button
+    Friend WithEvents nudTanzimatMoallagh As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents gbOwghatSharee As System.Windows.Forms.GroupBox
+    Friend WithEvents tlpOwghtSharee As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents PanelEntekhabSahrTanzimat As System.Windows.Forms.Panel
+    Friend WithEvents txtArz As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents txtTool As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents cmbShahr As System.Windows.Forms.ComboBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents PanelSedayMoazenTanzimat As System.Windows.Forms.Panel
+    Friend WithEvents btnZakhirehOwghatShareeTanzimat As System.Windows.Forms.Button
+    Friend WithEvents OpenFileDialogAzan As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents btnVorodSeda As System.Windows.Forms.Button
+    Friend WithEvents txtFileAzan As System.Windows.Forms.TextBox
+    Friend WithEvents chPakhshAzan As System.Windows.Forms.CheckBox
+End Class
