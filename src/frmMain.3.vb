@@ -184,10 +184,10 @@ Partial Public Class frmMain
             ' Dates are stored as day/month/year, so the parts are taken in reverse. For example,
             ' "05/11/1402" becomes year 1402, month 11, day 5 in the Persian calendar. A malformed
             ' date throws here.
-            TarikhParts = Split(TempString(2), "/")
+            TarikhParts = Split(TempString(3), "/")
             TarikhPayam = New DateTime(TarikhParts(2), TarikhParts(1), TarikhParts(0), New PersianCalendar)
-            ' Only the start date (third field) is compared, against midnight today. The time
-            ' field is ignored, so a reminder starting today is kept.
+            ' Only the end date (fourth field) is compared, against midnight today. The time
+            ' field is ignored, so a reminder ending today is kept.
             If TarikhPayam < TimeNow Then
                 Kelid = AllValues(RowCount, 0)
                 If GetSetting("SunCalendarJaws", "Events", Kelid, "pak") <> "pak" Then

@@ -427,7 +427,7 @@ Partial Public Class frmMain
         Dim i As Integer
         Dim arr() As String = Nothing
         For Each foundFile As String In searchResults
-            arr = Split(foundFile, "\")
+            arr = Split(foundFile, IO.Path.DirectorySeparatorChar)
             ' Cuts the last four characters, the ".xml" extension, from the file name. That bare
             ' name is the XML root element in every path below, the item Tag, and the value
             ' matched against saved names. For example, Book1.xml gives "Book1" and the path

@@ -204,8 +204,6 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Declare Function InternetCheckConnection Lib "wininet.dll" Alias "InternetCheckConnectionA" (ByVal lpszUrl As String, ByVal dwFlags As Long, ByVal dwReserved As Long) As Boolean
-
     Private Function InternetConnectionAvailable() As Boolean
         ' Flag 1 asks wininet to force a connection to the given host instead of relying on cached
         ' network state.
