@@ -90,7 +90,7 @@ Partial Public Class frmMain
         comboTekrar.Text = lstPayamha.SelectedItems(0).SubItems(4).Text
 
         dtShoroPayam.BoroBeTarikh(lstPayamha.SelectedItems(0).SubItems(2).Text)
-        If lstPayamha.SelectedItems(0).SubItems(3).Text = "30/12/9369" Then
+        If lstPayamha.SelectedItems(0).SubItems(3).Text = "29/12/9369" Then
             chTekrarNaMahdood.Enabled = True
             chTekrarNaMahdood.CheckState = CheckState.Checked
         Else
@@ -144,8 +144,8 @@ Partial Public Class frmMain
 
         ' Mid(Kelid, 1, 5) is the "HH:MM" section name and Mid(Kelid, 7) is the rest, starting at
         ' the repeat digit. This works only because the time is always five characters and the
-        ' repeat index is one digit. For example, "08:30-1-01/02/1400-30/12/9369" gives section
-        ' "Events\08:30" and key "1-01/02/1400-30/12/9369".
+        ' repeat index is one digit. For example, "08:30-1-01/02/1400-29/12/9369" gives section
+        ' "Events\08:30" and key "1-01/02/1400-29/12/9369".
         If GetSetting("SunCalendarJaws", "Events\" & Mid(Kelid, 1, 5), Mid(Kelid, 7), "pak") <> "pak" Then
             DeleteSetting("SunCalendarJaws", "Events\" & Mid(Kelid, 1, 5), Mid(Kelid, 7))
         End If
@@ -228,10 +228,10 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
-        ' An unlimited repeat is stored with the end "30/12/9369", and Virayesh tests for exactly
+        ' An unlimited repeat is stored with the end "29/12/9369", and Virayesh tests for exactly
         ' this text. For repeat "never" (index 0), the end equals the start.
         If chTekrarNaMahdood.CheckState = CheckState.Checked Then
-            StrTarikhPayan = "30/12/9369"
+            StrTarikhPayan = "29/12/9369"
         Else
             If comboTekrar.SelectedIndex = 0 Then
                 ' The Tag text goes into the key and is later parsed as day/month/year by
@@ -290,7 +290,7 @@ Partial Public Class frmMain
             ElemListviewItme.SubItems.Add(Zaman)
             ElemListviewItme.SubItems.Add(dtShoroPayam.Tag)
             If chTekrarNaMahdood.CheckState = CheckState.Checked Then
-                ElemListviewItme.SubItems.Add("30/12/9369")
+                ElemListviewItme.SubItems.Add("29/12/9369")
             Else
                 ElemListviewItme.SubItems.Add(StrTarikhPayan)
             End If

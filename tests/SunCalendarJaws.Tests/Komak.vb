@@ -51,6 +51,13 @@ Module Komak
         Return Matnha
     End Function
 
+    ''' <summary>The program's default form instances, as its own code reaches them.</summary>
+    ReadOnly Property Forms As Global.SunCalendarJaws.My.MyProject.MyForms
+        Get
+            Return Global.SunCalendarJaws.My.MyProject.Forms
+        End Get
+    End Property
+
     ''' <summary>Removes the program's settings that a test wrote.</summary>
     Sub PakKardanTanzimat()
         Try
