@@ -258,11 +258,12 @@ Partial Public Class frmMain
 
     ''' <summary>تبدیل تاریخ تقویم روزانه به تعیین ابتدا و انتهای ثبت پیام</summary>
     Private Sub DatePicker1_BoroBePayamGozary(ByVal s As Integer, ByVal m As Integer, ByVal r As Integer) Handles DatePicker1.BoroBePayamGozary
+        ' The tab is shown first: the date pickers on it load, and so reset to today, when first shown.
+        TabMain.SelectedTab = TabPageSabtPayam
         ' A new reminder starts and ends on the chosen day until the user changes it.
         dtPayanPayam.BoroBeTarikh(s, m, r)
         dtShoroPayam.BoroBeTarikh(s, m, r)
         GetListPaymha()
-        TabMain.SelectedTab = TabPageSabtPayam
         TabPageSabtPayam.Focus()
         txtPayam.Focus()
     End Sub

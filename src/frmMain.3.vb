@@ -149,9 +149,8 @@ Partial Public Class frmMain
         If GetSetting("SunCalendarJaws", "Events\" & Mid(Kelid, 1, 5), Mid(Kelid, 7), "pak") <> "pak" Then
             DeleteSetting("SunCalendarJaws", "Events\" & Mid(Kelid, 1, 5), Mid(Kelid, 7))
         End If
-        ' Only the list row is removed here. The settings were already deleted above, so no reload
-        ' is needed.
-        lstPayamha.Items.RemoveAt(lstPayamha.SelectedIndices(0))
+        ' The list is reloaded from the settings, so the search entries lose the deleted one too.
+        GetListPaymha()
 
         txtPayam.Focus()
 

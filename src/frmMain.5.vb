@@ -318,7 +318,7 @@ Partial Public Class frmMain
 
         ' Stored as "city|longitude|latitude". The value must have at least three fields, or
         ' arr(1) and arr(2) throw.
-        Dim arr() As String = Split(GetSetting("SunCalendarJaws", "Option", "ShahrOwghtSharee", "هيچ کدام|0|0"), "|")
+        Dim arr() As String = Split(GetSetting("SunCalendarJaws", "Option", "ShahrOwghtSharee", "هیچ کدام|0|0"), "|")
         cmbShahr.Text = arr(0)
         txtTool.Text = arr(1)
         txtArz.Text = arr(2)

@@ -57,11 +57,10 @@ Public Class frmSysTray
     ''' no city chosen no time is kept.
     ''' </summary>
     Public Sub GerftanOwghatSharee()
-        Dim arr() As String = Split(GetSetting("SunCalendarJaws", "Option", "ShahrOwghtSharee", "هيچ کدام|0|0"), "|")
+        Dim arr() As String = Split(GetSetting("SunCalendarJaws", "Option", "ShahrOwghtSharee", "هیچ کدام|0|0"), "|")
         OwghatEmrooz = Nothing
         RoozOwghat = Today
-        ' The default is written with the Arabic yeh and the city list with the Persian one.
-        If arr(0) = "هيچ کدام" OrElse arr(0) = "هیچ کدام" Then Exit Sub
+        If arr(0) = "هیچ کدام" Then Exit Sub
         Dim Fajr As String = Nothing, TolooAftab As String = Nothing, Zohr As String = Nothing, GhoroobAftab As String = Nothing, Maghreb As String = Nothing
         Dim OwghatSharee As New clsOvghatSharee
         OwghatSharee.ProcessALL(ShamsiDate.GetMonth(Now), ShamsiDate.GetDayOfMonth(Now), CSng(arr(1)), CSng(arr(2)), Fajr, TolooAftab, Zohr, GhoroobAftab, Maghreb)

@@ -30,4 +30,26 @@ Public Class MobadelTarikhTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub GregorianAndLunarDatesGiveTheOtherTwo()
+        Dim Javab = {"چهارشنبه 1 فروردین 1403", "چهارشنبه 20 مارس 2024", "چهارشنبه 11 رمضان 1445"}
+        Using f As New frmMain
+            f.Show()
+            Assert.Empty(Tabdil(f, 1, 2024, 3, 20))
+            Assert.Equal(Javab, f.lstJavabMoadelMobadel.Items.Cast(Of String))
+            Assert.Empty(Tabdil(f, 2, 1445, 9, 11))
+            Assert.Equal(Javab, f.lstJavabMoadelMobadel.Items.Cast(Of String))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DateACalendarCantHoldGivesEmpty()
+        Assert.Equal("", DateConvertor.MiladiToShamsi(1, 1, 1))
+        Assert.Equal("", DateConvertor.MiladiToHijri(1, 1, 1, 0))
+        Assert.Equal("", DateConvertor.HijriToMiladi(1445, 13, 1))
+        Assert.Equal("", DateConvertor.HijriToShamsi(1445, 13, 1))
+        Assert.Equal("", DateConvertor.ShamsiToMiladi(1403, 7, 31, DateConvertor.TypeKhoroji.Rooz))
+        Assert.Equal("", DateConvertor.ShamsiToHejri(1403, 7, 31, 0, DateConvertor.TypeKhoroji.Mah))
+    End Sub
+
 End Class
