@@ -28,73 +28,62 @@ Public Module DateConvertor
 
     ''' <summary>The Gregorian date of a Persian date, in the form TypeKhorojiTarikh.</summary>
     Public Function ShamsiToMiladi(ByVal Sal As Integer, ByVal Mah As Integer, ByVal Rooz As Integer, ByVal TypeKhorojiTarikh As TypeKhoroji) As String
-        Try
-            Dim t As New Date(Sal, Mah, Rooz, ShamsiDate)
-            Select Case TypeKhorojiTarikh
-                Case TypeKhoroji.Mah
-                    Return MiladiDate.GetMonth(t).ToString
-                Case TypeKhoroji.Rooz
-                    Return MiladiDate.GetDayOfMonth(t).ToString
-                Case Else
-                    Return MiladiDate.GetDayOfMonth(t) & " " & NamMahMiladi(MiladiDate.GetMonth(t)) & " " & Format(MiladiDate.GetYear(t), "0000")
-            End Select
-        Catch ex As Exception
-            Return ""
-        End Try
+        Return BaShekl(Sal, Mah, Rooz, 0, MiladiDate, NamMahMiladi, TypeKhorojiTarikh)
     End Function
 
     ''' <summary>The lunar date of a Persian date, Adjust days added, in the form TypeKhorojiTarikh.</summary>
     Public Function ShamsiToHejri(ByVal Sal As Integer, ByVal Mah As Integer, ByVal Rooz As Integer, ByVal Adjust As Integer, ByVal TypeKhorojiTarikh As TypeKhoroji) As String
-        Try
-            Dim t As Date = New Date(Sal, Mah, Rooz, ShamsiDate).AddDays(Adjust)
-            Select Case TypeKhorojiTarikh
-                Case TypeKhoroji.Mah
-                    Return HijriDate.GetMonth(t).ToString
-                Case TypeKhoroji.Rooz
-                    Return HijriDate.GetDayOfMonth(t).ToString
-                Case Else
-                    Return HijriDate.GetDayOfMonth(t) & " " & NamMahHijri(HijriDate.GetMonth(t)) & " " & Format(HijriDate.GetYear(t), "0000")
-            End Select
-        Catch ex As Exception
-            Return ""
-        End Try
+        Return BaShekl(Sal, Mah, Rooz, Adjust, HijriDate, NamMahHijri, TypeKhorojiTarikh)
     End Function
 
     ''' <summary>The Persian date of a Gregorian date as "day/month/year".</summary>
     Public Function MiladiToShamsi(ByVal y As Integer, ByVal m As Integer, ByVal d As Integer) As String
-        Try
-            Dim t As New Date(y, m, d, MiladiDate)
-            Return ShamsiDate.GetDayOfMonth(t) & "/" & ShamsiDate.GetMonth(t) & "/" & ShamsiDate.GetYear(t)
-        Catch ex As Exception
-            Return ""
-        End Try
+        Return Tabdil(y, m, d, MiladiDate, ShamsiDate, 0)
     End Function
 
     ''' <summary>The lunar date of a Gregorian date, Adjust days added, as "day/month/year".</summary>
     Public Function MiladiToHijri(ByVal y As Integer, ByVal m As Integer, ByVal d As Integer, ByVal Adjust As Integer) As String
-        Try
-            Dim t As Date = New Date(y, m, d, MiladiDate).AddDays(Adjust)
-            Return HijriDate.GetDayOfMonth(t) & "/" & HijriDate.GetMonth(t) & "/" & HijriDate.GetYear(t)
-        Catch ex As Exception
-            Return ""
-        End Try
+        Return Tabdil(y, m, d, MiladiDate, HijriDate, Adjust)
     End Function
 
     ''' <summary>The Gregorian date of a lunar date as "day/month/year".</summary>
     Public Function HijriToMiladi(ByVal y As Integer, ByVal m As Integer, ByVal d As Integer) As String
+        Return Tabdil(y, m, d, HijriDate, MiladiDate, 0)
+    End Function
+
+    ''' <summary>The Persian date of a lunar date as "day/month/year".</summary>
+    Public Function HijriToShamsi(ByVal y As Integer, ByVal m As Integer, ByVal d As Integer) As String
+        Return Tabdil(y, m, d, HijriDate, ShamsiDate, 0)
+    End Function
+
+    ''' <summary>
+    ''' The date y/m/d of calendar Az, Adjust days added, in calendar Be as "day/month/year"; "" when
+    ''' either calendar can't hold it.
+    ''' </summary>
+    Private Function Tabdil(ByVal y As Integer, ByVal m As Integer, ByVal d As Integer, ByVal Az As Calendar, ByVal Be As Calendar, ByVal Adjust As Integer) As String
         Try
-            Dim t As New Date(y, m, d, HijriDate)
-            Return MiladiDate.GetDayOfMonth(t) & "/" & MiladiDate.GetMonth(t) & "/" & MiladiDate.GetYear(t)
+            Dim t As Date = New Date(y, m, d, Az).AddDays(Adjust)
+            Return Be.GetDayOfMonth(t) & "/" & Be.GetMonth(t) & "/" & Be.GetYear(t)
         Catch ex As Exception
             Return ""
         End Try
     End Function
 
-    ''' <summary>The Persian date of a lunar date as "day/month/year".</summary>
-    Public Function HijriToShamsi(ByVal y As Integer, ByVal m As Integer, ByVal d As Integer) As String
+    ''' <summary>
+    ''' A Persian date, Adjust days added, in calendar Be in the form TypeKhorojiTarikh, NamMah naming
+    ''' Be's months; "" when either calendar can't hold it.
+    ''' </summary>
+    Private Function BaShekl(ByVal Sal As Integer, ByVal Mah As Integer, ByVal Rooz As Integer, ByVal Adjust As Integer, ByVal Be As Calendar, ByVal NamMah() As String, ByVal TypeKhorojiTarikh As TypeKhoroji) As String
         Try
-            Dim t As New Date(y, m, d, HijriDate)
-            Return ShamsiDate.GetDayOfMonth(t) & "/" & ShamsiDate.GetMonth(t) & "/" & ShamsiDate.GetYear(t)
+            Dim t As Date = New Date(Sal, Mah, Rooz, ShamsiDate).AddDays(Adjust)
+            Select Case TypeKhorojiTarikh
+                Case TypeKhoroji.Mah
+                    Return Be.GetMonth(t).ToString
+                Case TypeKhoroji.Rooz
+                    Return Be.GetDayOfMonth(t).ToString
+                Case Else
+                    Return Be.GetDayOfMonth(t) & " " & NamMah(Be.GetMonth(t)) & " " & Format(Be.GetYear(t), "0000")
+            End Select
         Catch ex As Exception
             Return ""
         End Try
