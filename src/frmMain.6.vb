@@ -102,11 +102,11 @@ Partial Public Class frmMain
         Help.ShowHelp(Me, Application.StartupPath & "\help.chm", HelpNavigator.Topic, "TanzimatOwghat.htm")
     End Sub
 
-    Private Sub txtFileAzan_HelpRequested(sender As Object, hlpevent As System.Windows.Forms.HelpEventArgs)
+    Private Sub txtFileAzan_HelpRequested(sender As Object, hlpevent As System.Windows.Forms.HelpEventArgs) Handles txtFileAzan.HelpRequested
         Help.ShowHelp(Me, Application.StartupPath & "\help.chm", HelpNavigator.Topic, "TanzimatOwghat.htm")
     End Sub
 
-    Private Sub btnVorodSeda_HelpRequested(sender As Object, hlpevent As System.Windows.Forms.HelpEventArgs)
+    Private Sub btnVorodSeda_HelpRequested(sender As Object, hlpevent As System.Windows.Forms.HelpEventArgs) Handles btnVorodSeda.HelpRequested
         Help.ShowHelp(Me, Application.StartupPath & "\help.chm", HelpNavigator.Topic, "TanzimatOwghat.htm")
     End Sub
 
