@@ -79,8 +79,9 @@ Public Class DatePicker
         lstRoozha.Items(0) = MatnKanarTarikh & " " & NamHafteh(Weekday(T, FirstDayOfWeek.Saturday) - 1) & " " & RoozEntekhaby.ToString & " " & NamMahShamsi(MahEntekhaby - 1) & " " & "ماه" & " " & SalEntekhaby.ToString
         ' Repaints at once instead of waiting for the list to redraw itself.
         Dim Item As New DrawItemEventArgs(lstRoozha.CreateGraphics(), lstRoozha.Font, lstRoozha.GetItemRectangle(0), 0, DrawItemState.HotLight)
-        If lstRoozha.Height > 255 Then lstRoozha.ItemHeight = 256 Else lstRoozha.ItemHeight = lstRoozha.Height
+        If lstRoozha.Height > 255 Then lstRoozha.ItemHeight = 255 Else lstRoozha.ItemHeight = lstRoozha.Height
         lstRoozha_DrawItem(Me, Item)
+        Item.Graphics.Dispose()
         lstRoozha.SelectedIndex = 0
         ' Tag holds the date as day/month/year, the same order BoroBeTarikh(String) parses, e.g.
         ' "28/12/1390".
@@ -169,6 +170,7 @@ Public Class DatePicker
             Dim R As New Rectangle(e.Bounds.Left, e.Bounds.Top, lstRoozha.Width, ItemHeight)
             Dim B As New SolidBrush(e.ForeColor)
             e.Graphics.DrawString(lstRoozha.GetItemText(lstRoozha.Items(0)), e.Font, B, e.Bounds, Format)
+            B.Dispose()
             e.DrawFocusRectangle()
         End If
     End Sub
@@ -178,6 +180,7 @@ Public Class DatePicker
         ' to that height.
         If lstRoozha.Height > 255 Then lstRoozha.ItemHeight = 255 Else lstRoozha.ItemHeight = lstRoozha.Height
         lstRoozha_DrawItem(Me, Item)
+        Item.Graphics.Dispose()
     End Sub
     Private Sub lstRoozha_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lstRoozha.KeyDown
         ' Built from the current selection. Day and week moves shift this Date and convert the

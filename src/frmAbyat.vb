@@ -110,8 +110,13 @@ Public Class frmAbyat
             ' linkTarikh is read at the same index as tarikh, so both arrays must list events in
             ' the same order.
             For Each StrTarikh In tarikh
-                linkha = linkha & "</br>" & _
-                    "<a href=' " & linkTarikh(i) & "'>" & StrTarikh.ToString & "</a>"
+                ' Events of a file without links (Nove 0) are listed as plain text.
+                If IsArray(linkTarikh) Then
+                    linkha = linkha & "</br>" & _
+                        "<a href=' " & linkTarikh(i) & "'>" & StrTarikh.ToString & "</a>"
+                Else
+                    linkha = linkha & "</br>" & StrTarikh.ToString
+                End If
                 i += 1
             Next
 

@@ -88,7 +88,12 @@ Partial Public Class frmMain
         If IsArray(rokhdadha) Then
             Dim i As Byte = 0
             For Each r As String In rokhdadha
-                linkha += "</br><a href=' " & linkharokhdadha(i) & "'>" & r.ToString & "</a>"
+                ' Events of a file without links (Nove 0) are listed as plain text.
+                If IsArray(linkharokhdadha) Then
+                    linkha += "</br><a href=' " & linkharokhdadha(i) & "'>" & r.ToString & "</a>"
+                Else
+                    linkha += "</br>" & r.ToString
+                End If
                 i += 1
             Next
             tRokhdad = "</br>" & rokhdadha.Length.ToString() & " رخداد برای " & TarikhShamsi(NoveKhoroji.ChandomNamMahSal4, Sal, Mah, Rooz)

@@ -17,6 +17,9 @@ Partial Public Class frmMain
         SaveSetting("SunCalendarJaws", "Events\ListEntezar", Saat & "-" & NoveTekrar & "-" & Tarikh, "0|" & Matn)
     End Sub
 
+    ''' <summary>The list row that Virayesh loaded for editing; its entry is the one a save replaces.</summary>
+    Private PayamVirayeshy As ListViewItem
+
     Public Sub GetListPaymha()
         Dim TempString(), settingValue As String
         Dim ElemListviewItme As ListViewItem
@@ -82,7 +85,9 @@ Partial Public Class frmMain
     Private Sub Virayesh()
         Dim Zaman() As String
         ' Requires a selected item. Its values are loaded into the form, and btnSabt.Tag becomes
-        ' "edit" so the next save first deletes the old entry by the list row's values.
+        ' "edit" so the next save first deletes the old entry by this row's values, even when the
+        ' selection has changed since.
+        PayamVirayeshy = lstPayamha.SelectedItems(0)
         txtPayam.Text = lstPayamha.SelectedItems(0).Text
         Zaman = Split(lstPayamha.SelectedItems(0).SubItems(1).Text, ":")
         nudSaat.Value = Zaman(0)
@@ -241,13 +246,17 @@ Partial Public Class frmMain
             End If
         End If
 
+        ' Two-digit hour and minute keep the time exactly five characters, which the Mid(…, 1, 5)
+        ' splits in the delete paths depend on.
+        Zaman = nudSaat.Value.ToString("00") & ":" & nudDaghigheh.Value.ToString("00")
+
         Select Case btnSabt.Tag
             Case "new"
                 lblDelete.Enabled = False
                 lblVirayesh.Enabled = False
             Case "edit"
                 Tekrar = ""
-                Select Case lstPayamha.SelectedItems(0).SubItems(4).Text
+                Select Case PayamVirayeshy.SubItems(4).Text
                     Case "هرگز"
                         Tekrar = "0"
                     Case "روزانه"
@@ -259,7 +268,11 @@ Partial Public Class frmMain
                     Case "سالانه"
                         Tekrar = "4"
                 End Select
-                Dim Kelid As String = lstPayamha.SelectedItems(0).SubItems(1).Text & "-" & Tekrar & "-" & lstPayamha.SelectedItems(0).SubItems(2).Text & "-" & lstPayamha.SelectedItems(0).SubItems(3).Text
+                Dim Kelid As String = PayamVirayeshy.SubItems(1).Text & "-" & Tekrar & "-" & PayamVirayeshy.SubItems(2).Text & "-" & PayamVirayeshy.SubItems(3).Text
+                ' The old entry is kept when another reminder already has the edited time, repeat
+                ' and dates; the check below then refuses the save.
+                Dim KelidJadid As String = Zaman & "-" & comboTekrar.SelectedIndex & "-" & dtShoroPayam.Tag & "-" & StrTarikhPayan
+                If Kelid <> KelidJadid AndAlso GetSetting("SunCalendarJaws", "Events", KelidJadid, "nist") <> "nist" Then Exit Select
                 If GetSetting("SunCalendarJaws", "Events", Kelid, "pak") <> "pak" Then
                     DeleteSetting("SunCalendarJaws", "Events", Kelid)
                 End If
@@ -272,12 +285,8 @@ Partial Public Class frmMain
                 If GetSetting("SunCalendarJaws", "Events\" & Mid(Kelid, 1, 5), Mid(Kelid, 7), "pak") <> "pak" Then
                     DeleteSetting("SunCalendarJaws", "Events\" & Mid(Kelid, 1, 5), Mid(Kelid, 7))
                 End If
-                lstPayamha.Items.RemoveAt(lstPayamha.SelectedIndices(0))
+                lstPayamha.Items.Remove(PayamVirayeshy)
         End Select
-
-        ' Two-digit hour and minute keep the time exactly five characters, which the Mid(…, 1, 5)
-        ' splits in the delete paths depend on.
-        Zaman = nudSaat.Value.ToString("00") & ":" & nudDaghigheh.Value.ToString("00")
 
         ' Time, repeat, start and end form the key, so two reminders cannot share all four and
         ' differ only in text. The "nist" default means the key is free.
@@ -350,6 +359,9 @@ Partial Public Class frmMain
 
     Private Sub lstPayamha_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lstPayamha.KeyDown
         If lstPayamha.SelectedIndices.Count > 0 Then
+            ' Enabled before a delete, which disables them again once the row is gone.
+            lblDelete.Enabled = True
+            lblVirayesh.Enabled = True
             If e.KeyCode = Keys.Enter Then
                 Call Virayesh()
             End If
@@ -357,8 +369,6 @@ Partial Public Class frmMain
             If e.KeyCode = Keys.Delete Then
                 Call DeletePayamEntekhaby()
             End If
-            lblDelete.Enabled = True
-            lblVirayesh.Enabled = True
         Else
             lblDelete.Enabled = False
             lblVirayesh.Enabled = False

@@ -151,10 +151,10 @@ Partial Public Class frmMain
             Case Keys.Enter
                 Try
                     ' SelectedItems(0) throws when nothing is selected. In that case the first
-                    ' book in the list is opened.
+                    ' book in the list is opened, if there is one.
                     AvardanMohtavyatKetab(lstViewKetabkhaneh.SelectedItems(0).Tag)
                 Catch ex As Exception
-                    AvardanMohtavyatKetab(lstViewKetabkhaneh.Items(0).Tag)
+                    If lstViewKetabkhaneh.Items.Count > 0 Then AvardanMohtavyatKetab(lstViewKetabkhaneh.Items(0).Tag)
                 End Try
         End Select
     End Sub
@@ -163,7 +163,7 @@ Partial Public Class frmMain
         Try
             AvardanMohtavyatKetab(lstViewKetabkhaneh.SelectedItems(0).Tag)
         Catch ex As Exception
-            AvardanMohtavyatKetab(lstViewKetabkhaneh.Items(0).Tag)
+            If lstViewKetabkhaneh.Items.Count > 0 Then AvardanMohtavyatKetab(lstViewKetabkhaneh.Items(0).Tag)
         End Try
     End Sub
 
@@ -171,7 +171,7 @@ Partial Public Class frmMain
         Try
             AvardanMohtavyatKetab(lstViewKetabkhaneh.SelectedItems(0).Tag)
         Catch ex As Exception
-            AvardanMohtavyatKetab(lstViewKetabkhaneh.Items(0).Tag)
+            If lstViewKetabkhaneh.Items.Count > 0 Then AvardanMohtavyatKetab(lstViewKetabkhaneh.Items(0).Tag)
         End Try
     End Sub
 
@@ -222,6 +222,7 @@ Partial Public Class frmMain
                         Call Daytime.SetWindowsClock(Daytime.GetTime)
                     Catch ex As Exception
                         MessageBox.Show("وجود اشکال در بروزرسانی تاریخ", "توجه", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
+                        Exit Sub
                     End Try
                     MessageBox.Show("عملیات بروزرسانی با موفقیت انجام شد", "توجه", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
                     ' The date picker is recalculated only in this branch, where the clock may

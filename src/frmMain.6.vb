@@ -169,7 +169,6 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub frmMain_PreviewKeyDown(sender As Object, e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles Me.PreviewKeyDown
-        Me.Text = CType(e.KeyCode, String)
         Select Case e.KeyCode
 
             Case Keys.Escape

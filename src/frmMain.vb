@@ -22,7 +22,7 @@ Partial Public Class frmMain
     ''' The Ansi modifier marshals lpszUrl as an ANSI string, which matches the "A" entry point
     ''' named in Alias.
     ''' </summary>
-    Private Declare Ansi Function InternetCheckConnection Lib "wininet.dll" Alias "InternetCheckConnectionA" (ByVal lpszUrl As String, ByVal dwFlags As Long, ByVal dwReserved As Long) As Boolean
+    Private Declare Ansi Function InternetCheckConnection Lib "wininet.dll" Alias "InternetCheckConnectionA" (ByVal lpszUrl As String, ByVal dwFlags As Integer, ByVal dwReserved As Integer) As Boolean
 
     ''' <summary>
     ''' InitializeComponent must run before any control is touched. Until it runs, every WithEvents

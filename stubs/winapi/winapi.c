@@ -15,7 +15,7 @@ typedef struct {
 } SYSTEMTIME;
 
 /* wininet: tries a TCP connection to the URL's host and port (80 for http, 443 for https). */
-int InternetCheckConnectionA(const char *url, long flags, long reserved)
+int InternetCheckConnectionA(const char *url, unsigned int flags, unsigned int reserved)
 {
     char host[256], port[8];
     const char *p = strstr(url, "://");

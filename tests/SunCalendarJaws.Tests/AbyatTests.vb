@@ -58,6 +58,9 @@ Public Class AbyatTests
             Assert.Contains("</br>1 ژانویه 2026</br>13 رجب 1447</br>", Matn)
             Assert.Contains("<a href=' https://fa.wikipedia.org/wiki/علی_بن_ابی_طالب'>ولادت امام علی، روز پدر</a>", Matn)
             Assert.Contains(">آغاز سال نو میلادی</a>", Matn)
+            ' a file whose events have no links lists their text
+            BaRokhdadBiLink(Sub() Seda(a, "AmadehKardanRokhdadha", args))
+            Assert.Contains("</br>ولادت امام علی، روز پدر</br>آغاز سال نو میلادی", CStr(args(0)))
         End Using
     End Sub
 

@@ -43,6 +43,10 @@ Public Class KetabkhanehTests
             Using f = Ketabkhaneh()
                 Ketab(f, "Khayyam").Selected = True
                 Seda(f, "lstViewKetabkhaneh_KeyDown", f.lstViewKetabkhaneh, New KeyEventArgs(Keys.Enter))
+                ' with no book in the list, Enter and the menu open nothing
+                f.lstViewKetabkhaneh.Items.Clear()
+                Seda(f, "lstViewKetabkhaneh_KeyDown", f.lstViewKetabkhaneh, New KeyEventArgs(Keys.Enter))
+                Seda(f, "mnuNamyeshMohtavyat_Click", f.mnuNamyeshMohtavyat, EventArgs.Empty)
             End Using
             Dim html = File.ReadAllText(Safheh)
             Assert.Contains("<title>رباعیات خیام</title>", html)

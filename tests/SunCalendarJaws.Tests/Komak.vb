@@ -58,6 +58,21 @@ Module Komak
         End Get
     End Property
 
+    ''' <summary>Runs action with the chosen events file swapped for a copy whose events have no links (Nove 0).</summary>
+    Sub BaRokhdadBiLink(ByVal action As Action)
+        Dim Ghabli As String = RokhdadEntekhaby
+        Dim Masir As String = IO.Path.Combine(MahlNasbBarnameh, "Events", "RokhdadBiLink.xml")
+        IO.File.WriteAllText(Masir, IO.File.ReadAllText(IO.Path.Combine(MahlNasbBarnameh, "Events", Ghabli & ".xml")) _
+            .Replace(Ghabli, "RokhdadBiLink").Replace("<Nove>1</Nove>", "<Nove>0</Nove>"))
+        RokhdadEntekhaby = "RokhdadBiLink"
+        Try
+            action()
+        Finally
+            RokhdadEntekhaby = Ghabli
+            IO.File.Delete(Masir)
+        End Try
+    End Sub
+
     ''' <summary>Removes the program's settings that a test wrote.</summary>
     Sub PakKardanTanzimat()
         Try

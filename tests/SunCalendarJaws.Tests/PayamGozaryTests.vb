@@ -85,11 +85,20 @@ Public Class PayamGozaryTests
         Assert.StartsWith("شمایک پیام با همین مشخصات دارید", Payam.Single())
         Assert.Equal({"جلسه", "جلسه", "0|جلسه"}, Jaha("08:30-1-5/11/1402-10/11/1402"))
         Assert.Equal({"جلسه"}, Satrha())
+        ' an edit onto another reminder's time, repeat and dates is refused and keeps the old entry
+        Sabt("دوم", 9, 1, "5/11/1402", "10/11/1402")
+        Entekhab("دوم")
+        Kelid(Keys.Enter)
+        f.nudSaat.Value = 8
+        Assert.StartsWith("شمایک پیام با همین مشخصات دارید", BaPayam(Sub() f.btnSabt.PerformClick()).Single())
+        Assert.Equal({"دوم", "دوم", "0|دوم"}, Jaha("09:30-1-5/11/1402-10/11/1402"))
+        Assert.Equal({"جلسه", "دوم"}, Satrha())
     End Sub
 
     <Fact>
     Public Sub EnterLoadsRowForEditAndSaveReplacesOldEntry()
         Sabt("جلسه", 8, 1, "5/11/1402", "10/11/1402")
+        Sabt("دیگر", 10, 1, "5/11/1402", "10/11/1402")
         Entekhab("جلسه")
         Kelid(Keys.Enter)
         Assert.Equal({"جلسه", "8", "30", "1", "5/11/1402", "10/11/1402", "edit"},
@@ -97,10 +106,12 @@ Public Class PayamGozaryTests
                       CStr(f.dtShoroPayam.Tag), CStr(f.dtPayanPayam.Tag), CStr(f.btnSabt.Tag)})
         f.txtPayam.Text = "جلسه دوم"
         f.nudSaat.Value = 9
+        ' the save replaces the row loaded for editing, though another row is selected now
+        Entekhab("دیگر")
         Assert.Empty(BaPayam(Sub() f.btnSabt.PerformClick()))
         Assert.Equal({"", "", ""}, Jaha("08:30-1-5/11/1402-10/11/1402"))
         Assert.Equal({"جلسه دوم", "جلسه دوم", "0|جلسه دوم"}, Jaha("09:30-1-5/11/1402-10/11/1402"))
-        Assert.Equal({"جلسه دوم"}, Satrha())
+        Assert.Equal({"جلسه دوم", "دیگر"}, Satrha())
     End Sub
 
     <Fact>
@@ -114,6 +125,8 @@ Public Class PayamGozaryTests
         Assert.Equal(3, f.lstPayamha.Items.Count)
         BaPayam(Pak, DialogResult.Yes)
         Assert.Equal({"", "", ""}, Jaha("08:30-0-5/11/1402-5/11/1402"))
+        ' nothing is selected after the delete, so its links are off
+        Assert.False(f.lblDelete.Enabled OrElse f.lblVirayesh.Enabled)
         Entekhab("ب")
         BaPayam(Sub() Seda(f, "lblDelete_LinkClicked", f.lblDelete, Nothing), DialogResult.Yes)
         Assert.Equal({"", "", ""}, Jaha("09:30-0-5/11/1402-5/11/1402"))

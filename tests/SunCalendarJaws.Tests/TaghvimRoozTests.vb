@@ -31,6 +31,10 @@ Public Class TaghvimRoozTests
             j = Rokhdadha(f, 1403, 2, 5)
             Assert.StartsWith("0 رخداد برای ", j(0))
             Assert.Equal("", j(1))
+            ' a file whose events have no links lists their text
+            BaRokhdadBiLink(Sub() j = Rokhdadha(f, 1404, 10, 11))
+            Assert.StartsWith("</br>2 رخداد برای ", j(0))
+            Assert.Equal("</br>ولادت امام علی، روز پدر</br>آغاز سال نو میلادی", j(1))
         End Using
     End Sub
 
@@ -96,6 +100,14 @@ Public Class TaghvimRoozTests
             Seda(dp, "NumericUpDownRoozShomar_PreviewKeyDown", dp.NumericUpDownRoozShomar, New PreviewKeyDownEventArgs(Keys.Enter))
             Assert.Equal("1400/1/1", Roz(dp))
             Assert.False(dp.PanelRoozShomar.Visible)
+        End Using
+        ' a picker let grow past its 255-pixel maximum, so its day list is taller than a list item
+        ' may be, still selects dates
+        Using g As New Form, dp As New DatePicker With {.MaximumSize = Drawing.Size.Empty, .Height = 300}
+            g.Controls.Add(dp)
+            g.Show()
+            dp.BoroBeTarikh(1403, 1, 1)
+            Assert.Equal("1403/1/1", Roz(dp))
         End Using
     End Sub
 
