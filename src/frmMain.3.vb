@@ -249,6 +249,8 @@ Partial Public Class frmMain
         ' Two-digit hour and minute keep the time exactly five characters, which the Mid(…, 1, 5)
         ' splits in the delete paths depend on.
         Zaman = nudSaat.Value.ToString("00") & ":" & nudDaghigheh.Value.ToString("00")
+        ' The key that the saved reminder takes.
+        Dim KelidJadid As String = Zaman & "-" & comboTekrar.SelectedIndex & "-" & dtShoroPayam.Tag & "-" & StrTarikhPayan
 
         Select Case btnSabt.Tag
             Case "new"
@@ -271,7 +273,6 @@ Partial Public Class frmMain
                 Dim Kelid As String = PayamVirayeshy.SubItems(1).Text & "-" & Tekrar & "-" & PayamVirayeshy.SubItems(2).Text & "-" & PayamVirayeshy.SubItems(3).Text
                 ' The old entry is kept when another reminder already has the edited time, repeat
                 ' and dates; the check below then refuses the save.
-                Dim KelidJadid As String = Zaman & "-" & comboTekrar.SelectedIndex & "-" & dtShoroPayam.Tag & "-" & StrTarikhPayan
                 If Kelid <> KelidJadid AndAlso GetSetting("SunCalendarJaws", "Events", KelidJadid, "nist") <> "nist" Then Exit Select
                 If GetSetting("SunCalendarJaws", "Events", Kelid, "pak") <> "pak" Then
                     DeleteSetting("SunCalendarJaws", "Events", Kelid)
@@ -290,7 +291,7 @@ Partial Public Class frmMain
 
         ' Time, repeat, start and end form the key, so two reminders cannot share all four and
         ' differ only in text. The "nist" default means the key is free.
-        Dim AA As String = GetSetting("SunCalendarJaws", "Events", Zaman & "-" & comboTekrar.SelectedIndex & "-" & dtShoroPayam.Tag & "-" & StrTarikhPayan, "nist")
+        Dim AA As String = GetSetting("SunCalendarJaws", "Events", KelidJadid, "nist")
 
         If AA = "nist" Then
             Call Sabt(Zaman, comboTekrar.SelectedIndex, dtShoroPayam.Tag & "-" & StrTarikhPayan, txtPayam.Text)
