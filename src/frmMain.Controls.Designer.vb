@@ -1,6 +1,52 @@
 Partial Class frmMain
     Inherits System.Windows.Forms.Form
 
+    Friend WithEvents TabMain As System.Windows.Forms.TabControl
+    Friend WithEvents TabPageTaghvimRooz As System.Windows.Forms.TabPage
+    Friend WithEvents TabPageMobadelTarikh As System.Windows.Forms.TabPage
+    Friend WithEvents TableLayoutMobadel As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents GroupBoxVorodTarikhMobadel As System.Windows.Forms.GroupBox
+    Friend WithEvents btnTabdil As System.Windows.Forms.Button
+    Friend WithEvents NumericUpDownSal As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDownMah As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDownRooz As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents GroupBoxTabdilAzMobadel As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbTabdilAz As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents lstJavabMoadelMobadel As System.Windows.Forms.ListBox
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents DatePicker1 As SunCalendarJaws.DatePicker
+    Friend WithEvents wbTaghvimRooz As System.Windows.Forms.WebBrowser
+    Friend WithEvents TabPageKetabKhaneh As System.Windows.Forms.TabPage
+    Friend WithEvents TableLayoutPanelKetabKhaneh As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents lstViewKetabkhaneh As System.Windows.Forms.ListView
+    Friend WithEvents colhNam As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colhSafhe As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colhGerdavarandeh As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colhTozihat As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colWebMail As System.Windows.Forms.ColumnHeader
+    Friend WithEvents wbNamyeshKetab As System.Windows.Forms.WebBrowser
+    Friend WithEvents ContextMenuStripLstKetabKhaneh As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuNamyeshMohtavyat As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPakKardanKetab As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabPageTanzimat As System.Windows.Forms.TabPage
+    Friend WithEvents TableLayoutPanelTanzimat As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents btnBeroozResanyTarikh As System.Windows.Forms.Button
+    Friend WithEvents gbTanzimatHotKey As System.Windows.Forms.GroupBox
+    Friend WithEvents btnTanzimatChangeHotKey As System.Windows.Forms.Button
+    Friend WithEvents txtHotKey As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TabPageSabtPayam As System.Windows.Forms.TabPage
+    Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents PanelTxtPayam As System.Windows.Forms.Panel
+    Friend WithEvents txtPayam As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents tlpSaatVaDghighet As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents PanelDaghighe As System.Windows.Forms.Panel
     Friend WithEvents nudDaghigheh As System.Windows.Forms.NumericUpDown
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents PanelSaat As System.Windows.Forms.Panel
