@@ -1,5 +1,4 @@
 Partial Class frmMain
-    Inherits System.Windows.Forms.Form
 
     Friend WithEvents TabMain As System.Windows.Forms.TabControl
     Friend WithEvents TabPageTaghvimRooz As System.Windows.Forms.TabPage

@@ -5,7 +5,6 @@ Imports System.Xml
 Imports System.Windows.Forms
 
 Partial Public Class frmMain
-    Inherits System.Windows.Forms.Form
 
 
     Private Sub btnJostejooPayamha_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnJostejooPayamha.Click

@@ -2,7 +2,6 @@ Imports System.Xml
 Imports System.Runtime.InteropServices
 
 Partial Public Class frmMain
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Shows a book in the browser. The page is built once from Library\&lt;name&gt;.xml and cached

@@ -1,7 +1,6 @@
 Imports System.Globalization
 
 Partial Public Class frmMain
-    Inherits System.Windows.Forms.Form
 
 #Region "Variables"
 

@@ -1,7 +1,6 @@
 Imports System.Globalization
 
 Partial Public Class frmMain
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Each reminder is written three times under the same time, repeat and dates: in Events, in a

@@ -1,12 +1,9 @@
 Imports System.IO 'کتابخانه ورودی خروجی
 Imports System.Xml
-Imports System.ValueType
-Imports System.Windows.Forms.HtmlElement
 
 Imports WMPLib
 
 Partial Public Class frmMain
-    Inherits System.Windows.Forms.Form
 
     Private Sub PerviewKeyDownTaghvimRooz(ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs)
 
