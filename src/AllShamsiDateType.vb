@@ -1,10 +1,6 @@
 Imports System.Globalization
 
 Friend Module AllShamsiDateType
-    ''' <summary>
-    ''' The Select in TarikhShamsi matches these members by number, so reordering or inserting
-    ''' members changes which format each one produces.
-    ''' </summary>
     Enum NoveKhoroji
         ChandShanbehChandomNamMahWithMahSal4 = 1
         ChandShanbehChandomNamMahWithMahSal2
@@ -28,58 +24,58 @@ Friend Module AllShamsiDateType
     Private ShamsiDate As New PersianCalendar
 
     Public Function TarikhShamsi(ByVal TypeKhorojiShamsiDate As NoveKhoroji, Optional ByVal Sal As Integer = Nothing, Optional ByVal Mah As Byte = Nothing, Optional ByVal Rooz As Byte = Nothing) As String
-        Dim DReturn As Integer, MReturn As Integer, RReturn As Integer
+        Dim SReturn As Integer, MReturn As Integer, RReturn As Integer
 
         ' Nothing for Integer and Byte is 0, so a zero in any one part makes the whole result use
         ' today's date.
         If Sal = Nothing Or Mah = Nothing Or Rooz = Nothing Then
-            DReturn = ShamsiDate.GetYear(Now)
+            SReturn = ShamsiDate.GetYear(Now)
             MReturn = ShamsiDate.GetMonth(Now)
             RReturn = ShamsiDate.GetDayOfMonth(Now)
         Else
-            DReturn = Sal
+            SReturn = Sal
             MReturn = Mah
             RReturn = Rooz
         End If
 
 
         ' Throws if the solar parts do not form a valid date, such as month 13.
-        Dim MilaDateShamsi As New Date(DReturn, MReturn, RReturn, New PersianCalendar)
+        Dim MilaDateShamsi As New Date(SReturn, MReturn, RReturn, New PersianCalendar)
 
-        Dim RooleHafteStr() As String = New String() {"شنبه", "یکشنبه", "دوشنبه", "سه شنبه", "چهارشنبه", "پنج شنبه", "جمعه"}
+        Dim NamRoozHafteh() As String = New String() {"شنبه", "یکشنبه", "دوشنبه", "سه شنبه", "چهارشنبه", "پنج شنبه", "جمعه"}
         ' With Saturday first, Weekday gives 1 for Saturday through 7 for Friday, matching
-        ' RooleHafteStr after subtracting 1.
-        Dim RooleHafteByte As Byte = CByte(Weekday(MilaDateShamsi, FirstDayOfWeek.Saturday))
+        ' NamRoozHafteh after subtracting 1.
+        Dim RoozHafteh As Integer = Weekday(MilaDateShamsi, FirstDayOfWeek.Saturday)
 
 
         Select Case TypeKhorojiShamsiDate
-            Case 10
+            Case NoveKhoroji.BaSlashSal2
                 ' Mid from position 3 keeps the year's last two digits: 1403 becomes "03".
-                Return CStr(RReturn) & "/" & CStr(MReturn) & "/" & Mid(CStr(DReturn), 3)
-            Case 9
-                Return CStr(RReturn) & "/" & CStr(MReturn) & "/" & CStr(DReturn)
-            Case 13
-                Return Mid(CStr(DReturn), 3) & "/" & CStr(MReturn) & "/" & CStr(RReturn)
-            Case 12
-                Return CStr(DReturn) & "/" & CStr(MReturn) & "/" & CStr(RReturn)
-            Case 8
+                Return CStr(RReturn) & "/" & CStr(MReturn) & "/" & Mid(CStr(SReturn), 3)
+            Case NoveKhoroji.BaSlashSal4
+                Return CStr(RReturn) & "/" & CStr(MReturn) & "/" & CStr(SReturn)
+            Case NoveKhoroji.BaSlashSal2Baraks
+                Return Mid(CStr(SReturn), 3) & "/" & CStr(MReturn) & "/" & CStr(RReturn)
+            Case NoveKhoroji.BaSlashSal4Baraks
+                Return CStr(SReturn) & "/" & CStr(MReturn) & "/" & CStr(RReturn)
+            Case NoveKhoroji.ChandomNamMah
                 Return RReturn & " " & NamMahShamsi(MReturn)
-            Case 7
-                Return RReturn & " " & NamMahShamsi(MReturn) & " " & Mid(CStr(DReturn), 3)
-            Case 6
-                Return RReturn & " " & NamMahShamsi(MReturn) & " " & DReturn
-            Case 5
-                Return RooleHafteStr(RooleHafteByte - 1) & " " & RReturn & " " & NamMahShamsi(MReturn)
-            Case 4
-                Return RooleHafteStr(RooleHafteByte - 1) & " " & RReturn & " " & NamMahShamsi(MReturn) & " " & Mid(CStr(DReturn), 3)
-            Case 3
-                Return RooleHafteStr(RooleHafteByte - 1) & " " & RReturn & " " & NamMahShamsi(MReturn) & " " & DReturn
-            Case 2
-                Return RooleHafteStr(RooleHafteByte - 1) & " " & RReturn & " " & NamMahShamsi(MReturn) & " " & "ماه" & " " & Mid(CStr(DReturn), 3)
-            Case 1
-                Return RooleHafteStr(RooleHafteByte - 1) & " " & RReturn & " " & NamMahShamsi(MReturn) & " " & "ماه" & " " & DReturn
-            Case 11
-                Return RooleHafteStr(RooleHafteByte - 1) & "," & RReturn & " " & NamMahShamsi(MReturn) & "," & DReturn
+            Case NoveKhoroji.ChandomNamMahSal2
+                Return RReturn & " " & NamMahShamsi(MReturn) & " " & Mid(CStr(SReturn), 3)
+            Case NoveKhoroji.ChandomNamMahSal4
+                Return RReturn & " " & NamMahShamsi(MReturn) & " " & SReturn
+            Case NoveKhoroji.ChandShanbehChandomNamMah
+                Return NamRoozHafteh(RoozHafteh - 1) & " " & RReturn & " " & NamMahShamsi(MReturn)
+            Case NoveKhoroji.ChandShanbehChandomNamMahSal2
+                Return NamRoozHafteh(RoozHafteh - 1) & " " & RReturn & " " & NamMahShamsi(MReturn) & " " & Mid(CStr(SReturn), 3)
+            Case NoveKhoroji.ChandShanbehChandomNamMahSal4
+                Return NamRoozHafteh(RoozHafteh - 1) & " " & RReturn & " " & NamMahShamsi(MReturn) & " " & SReturn
+            Case NoveKhoroji.ChandShanbehChandomNamMahWithMahSal2
+                Return NamRoozHafteh(RoozHafteh - 1) & " " & RReturn & " " & NamMahShamsi(MReturn) & " " & "ماه" & " " & Mid(CStr(SReturn), 3)
+            Case NoveKhoroji.ChandShanbehChandomNamMahWithMahSal4
+                Return NamRoozHafteh(RoozHafteh - 1) & " " & RReturn & " " & NamMahShamsi(MReturn) & " " & "ماه" & " " & SReturn
+            Case NoveKhoroji.ChandShanbehChandomNamMahWithMahSal4JodaBaKama
+                Return NamRoozHafteh(RoozHafteh - 1) & "," & RReturn & " " & NamMahShamsi(MReturn) & "," & SReturn
             Case Else
                 ' Any value outside 1 to 13 gives the text "0".
                 Return 0
