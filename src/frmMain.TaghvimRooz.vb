@@ -33,38 +33,34 @@ Partial Public Class frmMain
 
         Dim K1 As String
         K1 = "/" & RokhdadEntekhaby & "/" & RokhdadEntekhaby & "_" & Format(Mah, "00") & Format(Rooz, "00")
-        Dim SalHijri, MahHijri, RoozHijri, SalMiladi, MahMiladi, RoozMiladi As Integer
+        Dim SalHijri, MahHijri, RoozHijri, MahMiladi, RoozMiladi As Integer
 
         'دریافت تاریخ هجری
         SalHijri = 0
         MahHijri = 0
         RoozHijri = 0
-        ' The output arguments are passed here in a different order than in
-        ' DatePicker1_TaghirTarikh. K2 is built from whatever the fifth and sixth arguments
-        ' receive.
-        TabdilShamsiBeHijriGhamary(Sal, Mah, Rooz, RoozHijri, SalHijri, MahHijri)
-        ' Adding 12 lifts the first two-digit field of K2 above the month range of K1. A value of
-        ' 1 to 12 becomes 13 to 24, so a lunar key such as "_1305" cannot collide with a solar key
-        ' such as "_0105".
-        SalHijri = SalHijri + 12
+        TabdilShamsiBeHijriGhamary(Sal, Mah, Rooz, SalHijri, MahHijri, RoozHijri)
+        ' Adding 12 lifts the lunar month above the solar months of K1: 1 to 12 becomes 13 to 24,
+        ' so a lunar key such as "_1305" cannot collide with a solar key such as "_0105".
+        MahHijri = MahHijri + 12
 
         Dim K2 As String
-        K2 = "/" & RokhdadEntekhaby & "/" & RokhdadEntekhaby & "_" & Format(SalHijri, "00") & Format(MahHijri, "00")
+        K2 = "/" & RokhdadEntekhaby & "/" & RokhdadEntekhaby & "_" & Format(MahHijri, "00") & Format(RoozHijri, "00")
 
         'تاریخ شروع برای جستجو رخدادهای ماه جاری یازده ماه جلوتر
         'تاریخ پایان برای جستجو رخدادهای ماه جاری یک ماه عقب‌تر
-        SalHijri = 0
         MahHijri = 0
+        RoozHijri = 0
         'تاریخ برای جستجو رخدادهای ماه جاری یازده ماه عقب‌تر
         MahMiladi = ShamsiToMiladi(Sal, Mah, Rooz, TypeKhoroji.Mah) + 24
         'تاریخ برای جستجو رخدادهای ماه جاری یک ماه جلوتر
-        SalMiladi = ShamsiToMiladi(Sal, Mah, Rooz, TypeKhoroji.Rooz)
+        RoozMiladi = ShamsiToMiladi(Sal, Mah, Rooz, TypeKhoroji.Rooz)
         Dim K3 As String
-        K3 = "/" & RokhdadEntekhaby & "/" & RokhdadEntekhaby & "_" & Format(MahMiladi, "00") & Format(SalMiladi, "00")
+        K3 = "/" & RokhdadEntekhaby & "/" & RokhdadEntekhaby & "_" & Format(MahMiladi, "00") & Format(RoozMiladi, "00")
 
         'تاریخ برای جستجو رخدادهای پیش از 11 ماه عقبتر
         MahMiladi = 0
-        SalMiladi = 0
+        RoozMiladi = 0
 
         Dim rokhdadha() As String = Nothing
         Dim linkharokhdadha() As String = Nothing
@@ -87,9 +83,9 @@ Partial Public Class frmMain
             For Each r As String In rokhdadha
                 ' Events of a file without links (Nove 0) are listed as plain text.
                 If IsArray(linkharokhdadha) Then
-                    linkha += "</br><a href=' " & linkharokhdadha(i) & "'>" & r.ToString & "</a>"
+                    linkha += "</br><a href=' " & linkharokhdadha(i) & "'>" & r & "</a>"
                 Else
-                    linkha += "</br>" & r.ToString
+                    linkha += "</br>" & r
                 End If
                 i += 1
             Next
@@ -106,7 +102,6 @@ Partial Public Class frmMain
         ' GetAllSettings returns a two-column array of key and value, or no array when nothing is
         ' saved.
         Dim Tanzimat As Object = GetAllSettings("SunCalendarJaws", "Events")
-        Dim payamecount, topayamcount As Integer
         Dim tsplit() As String
         Dim txtpayam As String
         Dim param() As String
@@ -198,29 +193,29 @@ Partial Public Class frmMain
         Dim Mah As Integer = DatePicker1.MahEntekhaby
         Dim Rooz As Integer = DatePicker1.RoozEntekhaby
         K1 = "/" & RokhdadEntekhaby & "/" & RokhdadEntekhaby & "_" & Format(Mah, "00") & Format(Rooz, "00")
-        Dim SalHijri, MahHijri, RoozHijri, SalMiladi, MahMiladi, RoozMiladi As Integer
+        Dim SalHijri, MahHijri, RoozHijri, MahMiladi, RoozMiladi As Integer
 
         'دریافت تاریخ هجری
         SalHijri = 0
         MahHijri = 0
         RoozHijri = 0
-        TabdilShamsiBeHijriGhamary(Sal, Mah, Rooz, RoozHijri, SalHijri, MahHijri)
-        SalHijri = SalHijri + 12
-        K2 = "/" & RokhdadEntekhaby & "/" & RokhdadEntekhaby & "_" & SalHijri.ToString("00") & MahHijri.ToString("00")
+        TabdilShamsiBeHijriGhamary(Sal, Mah, Rooz, SalHijri, MahHijri, RoozHijri)
+        MahHijri = MahHijri + 12
+        K2 = "/" & RokhdadEntekhaby & "/" & RokhdadEntekhaby & "_" & MahHijri.ToString("00") & RoozHijri.ToString("00")
 
         'تاریخ شروع برای جستجو رخدادهای ماه جاری یازده ماه جلوتر
         'تاریخ پایان برای جستجو رخدادهای ماه جاری یک ماه عقب‌تر
-        SalHijri = 0
         MahHijri = 0
+        RoozHijri = 0
         'تاریخ برای جستجو رخدادهای ماه جاری یازده ماه عقب‌تر
         MahMiladi = ShamsiToMiladi(Sal, Mah, Rooz, TypeKhoroji.Mah) + 24
         'تاریخ برای جستجو رخدادهای ماه جاری یک ماه جلوتر
-        SalMiladi = ShamsiToMiladi(Sal, Mah, Rooz, TypeKhoroji.Rooz)
-        K3 = "/" & RokhdadEntekhaby & "/" & RokhdadEntekhaby & "_" & Format(MahMiladi, "00") & Format(SalMiladi, "00")
+        RoozMiladi = ShamsiToMiladi(Sal, Mah, Rooz, TypeKhoroji.Rooz)
+        K3 = "/" & RokhdadEntekhaby & "/" & RokhdadEntekhaby & "_" & Format(MahMiladi, "00") & Format(RoozMiladi, "00")
 
         'تاریخ برای جستجو رخدادهای پیش از 11 ماه عقبتر
         MahMiladi = 0
-        SalMiladi = 0
+        RoozMiladi = 0
 
         frmWiki.AmadehSazi(address, K1, K2, K3, Nothing)
         frmWiki.Show()
