@@ -13,10 +13,10 @@ Public Class frmAbyat
     Dim ShomarehBayt As Integer = Nothing
     Dim TedadAbyat As Integer = Nothing
     Private Sub FormOnTaskbar()
-        Dim Tool As Long = My.Computer.Screen.WorkingArea.Right - Me.Width
-        Dim Mix As Long = My.Computer.Screen.WorkingArea.Bottom - Me.Height
+        Dim xscreen As Long = My.Computer.Screen.WorkingArea.Right - Me.Width
+        Dim yscreen As Long = My.Computer.Screen.WorkingArea.Bottom - Me.Height
         ' Puts the bottom-right corner at the working area's corner, just above the taskbar.
-        Me.Location = New Point(Tool, Mix)
+        Me.Location = New Point(xscreen, yscreen)
     End Sub
 
     Private Sub frmAbyat_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -24,35 +24,35 @@ Public Class frmAbyat
         AmadehKardanRokhdadha(Rokhdad)
         Dim Abyat As String = Nothing
         AvardanAbyat(Abyat)
-        Dim makhloot As String = "<html dir=rtl><head><title>پنجره ابیات تقویم خورشیدی</title></head><body>" & _
+        Dim html As String = "<html dir=rtl><head><title>پنجره ابیات تقویم خورشیدی</title></head><body>" & _
             "<font face='Tahoma'>" & "<p>" & Rokhdad & "</p><a href='AbyatClick'>" & Abyat & "</a></font></body></html>"
         ' DocumentText loads through a navigation, so navigation must be allowed here.
         ' DocumentCompleted switches it off again so that clicking a link stays on this page.
         wbAbyat.AllowNavigation = True
-        wbAbyat.DocumentText = makhloot
+        wbAbyat.DocumentText = html
         FormOnTaskbar()
     End Sub
 
 #Region "Rokhdadha"
 
     Private Sub AmadehKardanRokhdadha(ByRef rokh As String)
-        Dim IsLeap As Integer = 0
+        Dim HijriSal As Integer = 0
         Dim HijriMah As Integer = 0
         Dim HijriRooz As Integer = 0
-        TabdilShamsiBeHijriGhamary(SalJary, MahJary, RoozJary, IsLeap, HijriMah, HijriRooz)
+        TabdilShamsiBeHijriGhamary(SalJary, MahJary, RoozJary, HijriSal, HijriMah, HijriRooz)
         Dim MiladiTarikh As String = "</br>" & _
             ShamsiToMiladi(SalJary, MahJary, RoozJary, TypeKhoroji.ChandomNamMahSal4) & "</br>"
-        Dim HijriTarikh As String = MiladiTarikh & HijriRooz.ToString & " " & NamMahHijri(HijriMah) & " " & IsLeap
-        Dim strRokhdad, name As String
-        GerftanRokhdad(SalJary, MahJary, RoozJary, strRokhdad, name)
+        Dim HijriTarikh As String = MiladiTarikh & HijriRooz.ToString & " " & NamMahHijri(HijriMah) & " " & HijriSal
+        Dim strRokhdad, linkha As String
+        GerftanRokhdad(SalJary, MahJary, RoozJary, strRokhdad, linkha)
         ' Everything up to the event links sits inside the NegahDarandeh link, which opens the day
         ' tab of the main window.
-        rokh = "<a href='NegahDarandeh'>" & strRokhdad & HijriTarikh & name
+        rokh = "<a href='NegahDarandeh'>" & strRokhdad & HijriTarikh & linkha
     End Sub
 
     Private Sub GerftanRokhdad(ByVal Sal As Integer, ByVal Mah As Integer, ByVal Rooz As Integer, ByRef tRokhdad As String, Optional ByRef linkha As String = Nothing)
 
-        ' Any failing step is skipped. If tarikh is never filled, it stays Nothing and the
+        ' Any failing step is skipped. If rokhdadha is never filled, it stays Nothing and the
         ' zero-event text is shown.
         On Error Resume Next
 
@@ -63,65 +63,65 @@ Public Class frmAbyat
         wbAbyat.Tag = Sal & "/" & Mah & "/" & Rooz
 
         ' Shamsi key, for example month 1, day 5 gives "_0105".
-        Dim Shorou As String = "/" & RokhdadEntekhaby & "/" & RokhdadEntekhaby & "_" & _
+        Dim K1 As String = "/" & RokhdadEntekhaby & "/" & RokhdadEntekhaby & "_" & _
             Format(Mah, "00") & Format(Rooz, "00")
         Dim HMah As Integer = Nothing
         Dim HRooz As Integer = Nothing
-        Dim LinkMah As Integer = Nothing
-        Dim LinkRooz As Integer = Nothing
-        Dim pichide As Integer = Nothing
-        TabdilShamsiBeHijriGhamary(Sal, Mah, Rooz, pichide, HMah, HRooz)
+        Dim MiladiMah As Integer = Nothing
+        Dim MiladiRooz As Integer = Nothing
+        Dim HSal As Integer = Nothing
+        TabdilShamsiBeHijriGhamary(Sal, Mah, Rooz, HSal, HMah, HRooz)
         ' Hijri month keys are shifted by 12 into 13–24 so they can share one events file with
         ' Shamsi keys. For example, Hijri 9/3 gives "_2103".
         HMah = HMah + 12
-        Dim Payan As String = "/" & RokhdadEntekhaby & "/" & RokhdadEntekhaby & "_" & _
+        Dim K2 As String = "/" & RokhdadEntekhaby & "/" & RokhdadEntekhaby & "_" & _
             Format(HMah, "00") & Format(HRooz, "00")
         HMah = Nothing
         HRooz = Nothing
         ' Gregorian month keys are shifted by 24 into 25–36. For example, Gregorian 3/21 gives
         ' "_2721".
-        LinkMah = CInt(ShamsiToMiladi(Sal, Mah, Rooz, TypeKhoroji.Mah)) + 24
-        LinkRooz = ShamsiToMiladi(Sal, Mah, Rooz, TypeKhoroji.Rooz)
-        Dim Link As String = "/" & RokhdadEntekhaby & "/" & RokhdadEntekhaby & "_" & _
-            Format(LinkMah, "00") & Format(LinkRooz, "00")
-        LinkMah = Nothing
-        LinkRooz = Nothing
-        Dim tarikh As String()
-        Dim linkTarikh As String()
+        MiladiMah = CInt(ShamsiToMiladi(Sal, Mah, Rooz, TypeKhoroji.Mah)) + 24
+        MiladiRooz = ShamsiToMiladi(Sal, Mah, Rooz, TypeKhoroji.Rooz)
+        Dim K3 As String = "/" & RokhdadEntekhaby & "/" & RokhdadEntekhaby & "_" & _
+            Format(MiladiMah, "00") & Format(MiladiRooz, "00")
+        MiladiMah = Nothing
+        MiladiRooz = Nothing
+        Dim rokhdadha As String()
+        Dim linkharokhdadha As String()
 
 
         Select Case ReadNode("/" & RokhdadEntekhaby & "/Info/Nove")
             Case 1
-                ReadListRokhdadha(Shorou, Payan, Link, tarikh, linkTarikh)
+                ReadListRokhdadha(K1, K2, K3, rokhdadha, linkharokhdadha)
                 wbAbyat.Tag = 1
             Case 0
-                ReadListRokhdadhaBiWiki(Shorou, Payan, Link, tarikh)
+                ReadListRokhdadhaBiWiki(K1, K2, K3, rokhdadha)
                 wbAbyat.Tag = 0
         End Select
 
-        Shorou = Nothing
-        Payan = Nothing
-        Link = Nothing
+        K1 = Nothing
+        K2 = Nothing
+        K3 = Nothing
         linkha = Nothing
 
-        If IsArray(tarikh) Then
-            Dim StrTarikh As String
+        If IsArray(rokhdadha) Then
+            Dim Rokhdad As String
             Dim i As Byte = Nothing
-            ' linkTarikh is read at the same index as tarikh, so both arrays must list events in
-            ' the same order.
-            For Each StrTarikh In tarikh
+            ' linkharokhdadha is read at the same index as rokhdadha, so both arrays must list
+            ' events in the same order.
+            For Each Rokhdad In rokhdadha
                 ' Events of a file without links (Nove 0) are listed as plain text.
-                If IsArray(linkTarikh) Then
+                If IsArray(linkharokhdadha) Then
                     linkha = linkha & "</br>" & _
-                        "<a href=' " & linkTarikh(i) & "'>" & StrTarikh.ToString & "</a>"
+                        "<a href=' " & linkharokhdadha(i) & "'>" & Rokhdad & "</a>"
                 Else
-                    linkha = linkha & "</br>" & StrTarikh.ToString
+                    linkha = linkha & "</br>" & Rokhdad
                 End If
                 i += 1
             Next
 
             'تعداد رخداد ها و نمایش پیغام هشدار آمیز
-            tRokhdad = "</br>" & tarikh.Length.ToString & " رخداد برای " & _
+            tRokhdad = "</br>" & rokhdadha.Length.ToString & " رخداد برای " & _
                  TarikhShamsi(NoveKhoroji.ChandShanbehChandomNamMahWithMahSal4, Sal, Mah, Rooz)
         Else
             linkha = ""
@@ -136,27 +136,27 @@ Public Class frmAbyat
 
         ' These keys must be built exactly as in GerftanRokhdad, or the wiki window looks up
         ' different nodes.
-        Dim Shorou As String = "/" & RokhdadEntekhaby & "/" & RokhdadEntekhaby & "_" & _
+        Dim K1 As String = "/" & RokhdadEntekhaby & "/" & RokhdadEntekhaby & "_" & _
             Format(Mah, "00") & Format(Rooz, "00")
         Dim HMah As Integer = Nothing
         Dim HRooz As Integer = Nothing
-        Dim LinkMah As Integer = Nothing
-        Dim LinkRooz As Integer = Nothing
-        Dim pichide As Integer = Nothing
-        TabdilShamsiBeHijriGhamary(Sal, Mah, Rooz, pichide, HMah, HRooz)
+        Dim MiladiMah As Integer = Nothing
+        Dim MiladiRooz As Integer = Nothing
+        Dim HSal As Integer = Nothing
+        TabdilShamsiBeHijriGhamary(Sal, Mah, Rooz, HSal, HMah, HRooz)
         HMah = HMah + 12
-        Dim Payan As String = "/" & RokhdadEntekhaby & "/" & RokhdadEntekhaby & "_" & _
+        Dim K2 As String = "/" & RokhdadEntekhaby & "/" & RokhdadEntekhaby & "_" & _
             HMah.ToString("00") & HRooz.ToString("00")
         HMah = Nothing
         HRooz = Nothing
-        LinkMah = CInt(ShamsiToMiladi(Sal, Mah, Rooz, TypeKhoroji.Mah)) + 24
-        LinkRooz = ShamsiToMiladi(Sal, Mah, Rooz, TypeKhoroji.Rooz)
-        Dim Link As String = "/" & RokhdadEntekhaby & "/" & RokhdadEntekhaby & "_" & _
-            Format(LinkMah, "00") & Format(LinkRooz, "00")
-        LinkMah = Nothing
-        LinkRooz = Nothing
+        MiladiMah = CInt(ShamsiToMiladi(Sal, Mah, Rooz, TypeKhoroji.Mah)) + 24
+        MiladiRooz = ShamsiToMiladi(Sal, Mah, Rooz, TypeKhoroji.Rooz)
+        Dim K3 As String = "/" & RokhdadEntekhaby & "/" & RokhdadEntekhaby & "_" & _
+            Format(MiladiMah, "00") & Format(MiladiRooz, "00")
+        MiladiMah = Nothing
+        MiladiRooz = Nothing
 
-        frmWiki.AmadehSazi(address, Shorou, Payan, Link, Nothing)
+        frmWiki.AmadehSazi(address, K1, K2, K3, Nothing)
         frmWiki.Show()
     End Sub
 
@@ -164,18 +164,18 @@ Public Class frmAbyat
         ' To get the element that fired the event, use:
         Dim element As HtmlElement = wbAbyat.Document.ActiveElement
 
-        Dim Makhloot As String = element.GetAttribute("href")
+        Dim hrefValue As String = element.GetAttribute("href")
 
         ' Both fixed link names are checked before the wiki fallback. Any href containing these
         ' words never reaches Wiki.
-        If Makhloot.Contains("NegahDarandeh") = True Then
+        If hrefValue.Contains("NegahDarandeh") = True Then
             frmMain.TabMain.SelectedTab = frmMain.TabPageTaghvimRooz
             frmMain.Show()
             frmMain.DatePicker1.Focus()
             Exit Sub
         End If
 
-        If Makhloot.Contains("AbyatClick") = True Then
+        If hrefValue.Contains("AbyatClick") = True Then
             frmMain.AvardanKetabHa()
             frmMain.TabMain.SelectedTab = frmMain.TabPageKetabKhaneh
             frmMain.Show()
@@ -184,9 +184,9 @@ Public Class frmAbyat
 
         ' The first eight characters of the href are dropped before it is used as the wiki
         ' address.
-        Makhloot = Mid(Makhloot, 9)
+        hrefValue = Mid(hrefValue, 9)
 
-        Wiki(Makhloot)
+        Wiki(hrefValue)
 
     End Sub
 
@@ -199,7 +199,6 @@ Public Class frmAbyat
     ''' book is reused and the verse steps from ShomarehBayt, wrapping within 1..TedadAbyat.
     ''' </summary>
     Private Sub AvardanAbyat(ByRef Abyat As String, Optional ByVal AzKetab As Boolean = False, Optional ByVal Ghably As Boolean = False, Optional ByVal ShomarehBaytDarkhasty As Integer = 1)
-        Dim Taghir As Boolean = True
         Dim TedadKitab As Integer = CInt(GetSetting("SunCalendarJaws", "Library", "Tedad", 0))
 
         ' With no books registered, only the message is built and no library file is opened.
@@ -235,11 +234,8 @@ Public Class frmAbyat
                 ' Wraps around. With 120 verses, "next" from 120 returns to 1.
                 If ShomarehBayt > TedadAbyat Then ShomarehBayt = 1
             Else
-                ' Taghir is always True, so this is the same as Ghably = True.
-                If Ghably = Taghir Then
-                    ShomarehBayt = Me.ShomarehBayt - 1
-                    If ShomarehBayt < 1 Then ShomarehBayt = TedadAbyat
-                End If
+                ShomarehBayt = Me.ShomarehBayt - 1
+                If ShomarehBayt < 1 Then ShomarehBayt = TedadAbyat
             End If
             ' The default of 1 overrides the stepped number, so callers must pass 0 to keep
             ' next/previous.
