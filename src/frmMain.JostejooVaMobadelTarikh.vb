@@ -18,7 +18,7 @@ Partial Public Class frmMain
                 Dim autoCompleteCustomValue2 As String = Nothing
                 Dim It() As String = Nothing
                 For i As Integer = 0 To txtJostejoo.AutoCompleteCustomSource.Count - 1
-                    autoCompleteCustomValue = txtJostejoo.AutoCompleteCustomSource.Item(i).ToString
+                    autoCompleteCustomValue = txtJostejoo.AutoCompleteCustomSource.Item(i)
                     ' Fields are joined with spaces for matching, so a search phrase can span two
                     ' adjacent fields.
                     autoCompleteCustomValue2 = Replace(autoCompleteCustomValue, "|", " ")
@@ -45,7 +45,7 @@ Partial Public Class frmMain
             Dim It() As String = Nothing
             Dim autoCompleteCustomValue As String = Nothing
             For i As Integer = 0 To txtJostejoo.AutoCompleteCustomSource.Count - 1
-                autoCompleteCustomValue = txtJostejoo.AutoCompleteCustomSource.Item(i).ToString
+                autoCompleteCustomValue = txtJostejoo.AutoCompleteCustomSource.Item(i)
                 It = Split(autoCompleteCustomValue, "|")
                 Dim mItem As New System.Windows.Forms.ListViewItem(It(0), 0)
                 mItem.SubItems.Add(It(1))
@@ -200,11 +200,10 @@ Partial Public Class frmMain
             ArrRooz(5) = "پنج شنبه"
             ArrRooz(6) = "جمعه"
             Dim RoozHafteh As Integer = -1
-            Dim SattrTarikhMiladi As String = Nothing
+            Dim NamRoozHafteh As String = Nothing
             Dim SattrTarikhShamsi As String = Nothing
             Dim SattrTarikhHejri As String = Nothing
-            Dim SattrTarikh As String = Nothing
-            Dim tarikh As String = Nothing
+            Dim SattrTarikhMiladi As String = Nothing
             Select Case cmbTabdilAz.SelectedIndex
                 Case 0
                     ' A DateTime built from Persian parts marks the same day on the common
@@ -212,83 +211,75 @@ Partial Public Class frmMain
                     Dim tarikhMiladi As DateTime = New DateTime(Sal, Mah, Roz, New PersianCalendar)
                     RoozHafteh = Weekday(tarikhMiladi, FirstDayOfWeek.Saturday)
 
-                    ' Despite its name, SattrTarikhMiladi holds only the weekday name and a space.
-                    ' It is the prefix shared by all three output lines.
-                    SattrTarikhMiladi = ArrRooz((RoozHafteh - 1)) & " "
-                    Dim mystateHejri = SattrTarikhMiladi & Roz.ToString & " "
-                    SattrTarikhShamsi = mystateHejri & AllShamsiDateType.NamMahShamsi(Mah) & " " & Sal.ToString
-                    Dim tarikhSetteat As String = DateConvertor.ShamsiToHejri(Sal, Mah, Roz, _
-                                                                          MoteghayerhayEshteraky.AdjustHijriDate, _
-                                                                          DateConvertor.TypeKhoroji.ChandomNamMahSal4)
+                    ' The weekday's name and a space start all three output lines.
+                    NamRoozHafteh = ArrRooz(RoozHafteh - 1) & " "
+                    SattrTarikhShamsi = NamRoozHafteh & Roz.ToString & " " & AllShamsiDateType.NamMahShamsi(Mah) & " " & Sal.ToString
+                    Dim NatijehHejri As String = DateConvertor.ShamsiToHejri(Sal, Mah, Roz, _
+                                                                         MoteghayerhayEshteraky.AdjustHijriDate, _
+                                                                         DateConvertor.TypeKhoroji.ChandomNamMahSal4)
                     ' An empty conversion result gives an empty line, not a bare weekday.
-                    If tarikhSetteat <> "" Then
-                        SattrTarikhHejri = SattrTarikhMiladi & tarikhSetteat
+                    If NatijehHejri <> "" Then
+                        SattrTarikhHejri = NamRoozHafteh & NatijehHejri
                     Else
-                        SattrTarikhHejri = tarikhSetteat
+                        SattrTarikhHejri = NatijehHejri
                     End If
-                    Dim tarikhMiladiiii As String = DateConvertor.ShamsiToMiladi(Sal, Mah, Roz, _
-                                                                          DateConvertor.TypeKhoroji.ChandomNamMahSal4)
-                    If tarikhMiladiiii <> "" Then
-                        SattrTarikh = SattrTarikhMiladi & tarikhMiladiiii
+                    Dim Natijeh As String = DateConvertor.ShamsiToMiladi(Sal, Mah, Roz, _
+                                                                  DateConvertor.TypeKhoroji.ChandomNamMahSal4)
+                    If Natijeh <> "" Then
+                        SattrTarikhMiladi = NamRoozHafteh & Natijeh
                     Else
 
-                        SattrTarikh = tarikhMiladiiii
+                        SattrTarikhMiladi = Natijeh
                     End If
                 Case 1
                     Dim tarikhMiladi As DateTime = New DateTime(Sal, Mah, Roz, New GregorianCalendar)
                     RoozHafteh = Weekday(tarikhMiladi, FirstDayOfWeek.Saturday)
 
-                    SattrTarikhMiladi = ArrRooz((RoozHafteh - 1)) & " "
-                    Dim mystateHejri = SattrTarikhMiladi & Roz.ToString & " "
-                    SattrTarikh = mystateHejri & DateConvertor.NamMahMiladi(Mah) & " " & Sal.ToString
-                    Dim tarikhSetteat As String = DateConvertor.MiladiToHijri(Sal, Mah, Roz, _
-                                                                          MoteghayerhayEshteraky.AdjustHijriDate)
-                    If tarikhSetteat <> "" Then
+                    NamRoozHafteh = ArrRooz(RoozHafteh - 1) & " "
+                    SattrTarikhMiladi = NamRoozHafteh & Roz.ToString & " " & DateConvertor.NamMahMiladi(Mah) & " " & Sal.ToString
+                    Dim NatijehHejri As String = DateConvertor.MiladiToHijri(Sal, Mah, Roz, _
+                                                                         MoteghayerhayEshteraky.AdjustHijriDate)
+                    If NatijehHejri <> "" Then
                         ' The result is read as day/month/year. arr(1) is turned into a month name
                         ' and the year is padded to four digits. For example, "5/3/45" becomes the
                         ' weekday, 5, the name of month 3, and 0045.
-                        Dim arr() As String = Split(tarikhSetteat, "/")
-                        Dim mystateMiladi = SattrTarikhMiladi & arr(0) & " "
-                        SattrTarikhHejri = mystateMiladi & DateConvertor.NamMahHijri(CInt(arr(1))) & " " & Format(CInt(arr(2)), "0000")
+                        Dim arr() As String = Split(NatijehHejri, "/")
+                        SattrTarikhHejri = NamRoozHafteh & arr(0) & " " & DateConvertor.NamMahHijri(CInt(arr(1))) & " " & Format(CInt(arr(2)), "0000")
                     Else
-                        SattrTarikhHejri = tarikhSetteat
+                        SattrTarikhHejri = NatijehHejri
                     End If
-                    Dim tarikhMiladiiii As String = DateConvertor.MiladiToShamsi(Sal, Mah, Roz)
-                    If tarikhMiladiiii <> "" Then
-                        Dim arr() As String = Split(tarikhMiladiiii, "/")
-                        Dim mysShamsi = SattrTarikhMiladi & arr(0) & " "
-                        SattrTarikhShamsi = mysShamsi & AllShamsiDateType.NamMahShamsi(CInt(arr(1))) & " " & Format(CInt(arr(2)), "0000")
+                    Dim Natijeh As String = DateConvertor.MiladiToShamsi(Sal, Mah, Roz)
+                    If Natijeh <> "" Then
+                        Dim arr() As String = Split(Natijeh, "/")
+                        SattrTarikhShamsi = NamRoozHafteh & arr(0) & " " & AllShamsiDateType.NamMahShamsi(CInt(arr(1))) & " " & Format(CInt(arr(2)), "0000")
                     Else
-                        SattrTarikhShamsi = tarikhMiladiiii
+                        SattrTarikhShamsi = Natijeh
                     End If
                 Case 2
                     Dim tarikhMiladi As DateTime = New DateTime(Sal, Mah, Roz, New HijriCalendar)
                     RoozHafteh = Weekday(tarikhMiladi, FirstDayOfWeek.Saturday)
-                    SattrTarikhMiladi = ArrRooz((RoozHafteh - 1)) & " "
-                    Dim mystateHejri = SattrTarikhMiladi & Roz.ToString & " "
-                    SattrTarikhHejri = mystateHejri & DateConvertor.NamMahHijri(Mah) & " " & Sal.ToString
-                    Dim tarikhMiladiiii As String = DateConvertor.HijriToMiladi(Sal, Mah, Roz)
-                    If tarikhMiladiiii <> "" Then
-                        Dim arr() As String = Split(tarikhMiladiiii, "/")
-                        Dim myMiladi = SattrTarikhMiladi & arr(0) & " "
-                        SattrTarikh = myMiladi & DateConvertor.NamMahMiladi(CInt(arr(1))) & " " & Format(CInt(arr(2)), "0000")
+                    NamRoozHafteh = ArrRooz(RoozHafteh - 1) & " "
+                    SattrTarikhHejri = NamRoozHafteh & Roz.ToString & " " & DateConvertor.NamMahHijri(Mah) & " " & Sal.ToString
+                    Dim Natijeh As String = DateConvertor.HijriToMiladi(Sal, Mah, Roz)
+                    If Natijeh <> "" Then
+                        Dim arr() As String = Split(Natijeh, "/")
+                        SattrTarikhMiladi = NamRoozHafteh & arr(0) & " " & DateConvertor.NamMahMiladi(CInt(arr(1))) & " " & Format(CInt(arr(2)), "0000")
                     Else
-                        SattrTarikh = tarikhMiladiiii
+                        SattrTarikhMiladi = Natijeh
                     End If
-                    tarikhMiladiiii = DateConvertor.HijriToShamsi(Sal, Mah, Roz)
-                    If tarikhMiladiiii <> "" Then
-                        Dim arr() As String = Split(tarikhMiladiiii, "/")
-                        Dim mystateShamsi = SattrTarikhMiladi & arr(0) & " "
-                        SattrTarikhShamsi = mystateShamsi & AllShamsiDateType.NamMahShamsi(CInt(arr(1))) & " " & Format(CInt(arr(2)), "0000")
+                    Natijeh = DateConvertor.HijriToShamsi(Sal, Mah, Roz)
+                    If Natijeh <> "" Then
+                        Dim arr() As String = Split(Natijeh, "/")
+                        SattrTarikhShamsi = NamRoozHafteh & arr(0) & " " & AllShamsiDateType.NamMahShamsi(CInt(arr(1))) & " " & Format(CInt(arr(2)), "0000")
                     Else
-                        SattrTarikhShamsi = tarikhMiladiiii
+                        SattrTarikhShamsi = Natijeh
                     End If
             End Select
             ' The output order is always Persian, Gregorian, Hijri, whichever calendar the date
             ' was entered in.
             lstJavabMoadelMobadel.Items.Clear()
             lstJavabMoadelMobadel.Items.Add(SattrTarikhShamsi)
-            lstJavabMoadelMobadel.Items.Add(SattrTarikh)
+            lstJavabMoadelMobadel.Items.Add(SattrTarikhMiladi)
             lstJavabMoadelMobadel.Items.Add(SattrTarikhHejri)
             If lstJavabMoadelMobadel.Visible = False Then
                 lstJavabMoadelMobadel.Visible = True
@@ -434,7 +425,7 @@ Partial Public Class frmMain
             Dim str As String = Mid(arr(UBound(arr)), 1, Len(arr(UBound(arr))) - 4)
             ReadXml.openXml(foundFile)
             ' The image index is the file's position in the search results: 0, 1, 2 and so on.
-            Dim mItem As New System.Windows.Forms.ListViewItem(ReadXml.ReadNode("/" & str & "/info/Crative"), CInt(i))
+            Dim mItem As New System.Windows.Forms.ListViewItem(ReadXml.ReadNode("/" & str & "/info/Crative"), i)
             mItem.SubItems.Add(ReadXml.ReadNode("/" & str & "/info/Tedad"))
             mItem.SubItems.Add(ReadXml.ReadNode("/" & str & "/info/Authrous"))
             mItem.SubItems.Add(ReadXml.ReadNode("/" & str & "/info/Comment"))
