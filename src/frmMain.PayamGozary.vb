@@ -217,15 +217,13 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
-        Dim TimeNow As New DateTime(ShamsiDate.GetYear(Now), ShamsiDate.GetMonth(Now), ShamsiDate.GetDayOfMonth(Now), New PersianCalendar)
-
         ' در اين قسمت تاريخ انتخابي دريافت ميشه و تبديل به عدد ميشود
-        Dim TarikhNahayeshrooye = New DateTime(dtShoroPayam.SalEntekhaby, dtShoroPayam.MahEntekhaby, dtShoroPayam.RoozEntekhaby, New PersianCalendar)
-        Dim TarikhPayane = New DateTime(dtPayanPayam.SalEntekhaby, dtPayanPayam.MahEntekhaby, dtPayanPayam.RoozEntekhaby, New PersianCalendar)
+        Dim TarikhShoro = New DateTime(dtShoroPayam.SalEntekhaby, dtShoroPayam.MahEntekhaby, dtShoroPayam.RoozEntekhaby, New PersianCalendar)
+        Dim TarikhPayan = New DateTime(dtPayanPayam.SalEntekhaby, dtPayanPayam.MahEntekhaby, dtPayanPayam.RoozEntekhaby, New PersianCalendar)
 
         ' The end date is checked only while its panel is enabled, that is, when a repeat is
         ' chosen and it is not unlimited.
-        If PanelPayanPayam.Enabled = True AndAlso TarikhPayane < TarikhNahayeshrooye Then
+        If PanelPayanPayam.Enabled = True AndAlso TarikhPayan < TarikhShoro Then
             MessageBox.Show("تاریخ پایان کوچکتر از تاریخ شروع است", "توجه", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
             dtPayanPayam.Focus()
             Exit Sub
@@ -290,9 +288,7 @@ Partial Public Class frmMain
 
         ' Time, repeat, start and end form the key, so two reminders cannot share all four and
         ' differ only in text. The "nist" default means the key is free.
-        Dim AA As String = GetSetting("SunCalendarJaws", "Events", KelidJadid, "nist")
-
-        If AA = "nist" Then
+        If GetSetting("SunCalendarJaws", "Events", KelidJadid, "nist") = "nist" Then
             Call Sabt(Zaman, comboTekrar.SelectedIndex, dtShoroPayam.Tag & "-" & StrTarikhPayan, txtPayam.Text)
             Dim ElemListviewItme As New ListViewItem(txtPayam.Text, 0)
             ElemListviewItme.SubItems.Add(Zaman)
