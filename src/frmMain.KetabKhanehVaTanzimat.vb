@@ -21,17 +21,17 @@ Partial Public Class frmMain
                 My.Computer.FileSystem.CreateDirectory(MahlNasbBarnameh & "\Library\Temp\")
             End If
             ReadXml.openXml(MahlNasbBarnameh & "\Library\" & NamKetabEntekhaby & ".xml")
-            Dim charCount, i As Integer
+            Dim TedadAbyat, i As Integer
             ' Tedad is the number of stanzas. If it is zero or less, the loop does not run and the
             ' page has a heading but an empty body.
-            charCount = ReadXml.ReadNode("/" & NamKetabEntekhaby & "/info/Tedad")
+            TedadAbyat = ReadXml.ReadNode("/" & NamKetabEntekhaby & "/info/Tedad")
             Dim cont As String = Nothing
             Windows.Forms.Application.DoEvents()
             Dim HTML As String = Nothing
             ' Stanza i is the node named book name plus i, for example /Name/Name3/M1..M4. Its
             ' four lines are joined with breaks, and a blank line follows each stanza. The kashida
             ' stretch character is removed from every line.
-            For i = 1 To charCount
+            For i = 1 To TedadAbyat
                 cont = Replace(ReadXml.ReadNode("/" & NamKetabEntekhaby & "/" & NamKetabEntekhaby & i & "/M1"), "ـ", "") _
                 & "</br>" & Replace(ReadXml.ReadNode("/" & NamKetabEntekhaby & "/" & NamKetabEntekhaby & i & "/M2"), "ـ", "") _
                 & "</br>" & Replace(ReadXml.ReadNode("/" & NamKetabEntekhaby & "/" & NamKetabEntekhaby & i & "/M3"), "ـ", "") _
@@ -106,25 +106,25 @@ Partial Public Class frmMain
             ' among the checked items, not its position in the list.
             For count = 0 To CKV.Count - 1
                 If CKV.Item(count).Checked = True Then
-                    SaveSetting("SunCalendarJaws", "Library", CInt(count + 1), CKV.Item(count).Tag)
-                    SaveSetting("SunCalendarJaws", "Library", "Tedad", CInt(count + 1))
+                    SaveSetting("SunCalendarJaws", "Library", count + 1, CKV.Item(count).Tag)
+                    SaveSetting("SunCalendarJaws", "Library", "Tedad", count + 1)
                 End If
             Next
         End If
     End Sub
 
     Private Sub lstViewKetabkhaneh_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lstViewKetabkhaneh.KeyDown
-        Dim tozihat As String
-        Dim dkmes As Integer
+        Dim NamKetab As String
+        Dim Javab As Integer
         Select Case e.KeyCode
             Case Keys.Delete
                 If lstViewKetabkhaneh.SelectedIndices.Count <= 0 Then
                     Exit Sub
                 End If
                 ' Tag holds the book's file name without extension. Text is only the display name.
-                tozihat = lstViewKetabkhaneh.SelectedItems(0).Tag
-                dkmes = MessageBox.Show("آیا می خواهید کتاب " & lstViewKetabkhaneh.SelectedItems(0).Text & " را پاک کنید؟", "توجه", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
-                If dkmes = vbYes Then
+                NamKetab = lstViewKetabkhaneh.SelectedItems(0).Tag
+                Javab = MessageBox.Show("آیا می خواهید کتاب " & lstViewKetabkhaneh.SelectedItems(0).Text & " را پاک کنید؟", "توجه", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
+                If Javab = vbYes Then
                     ' Unchecking first raises ItemChecked, which rewrites the saved slots without
                     ' this book, before its files are removed.
                     lstViewKetabkhaneh.SelectedItems(0).Checked = False
@@ -132,13 +132,13 @@ Partial Public Class frmMain
                         ' If the XML cannot be deleted, the image and cached page are left alone
                         ' and an error is shown. After the XML is gone, failures on the other two
                         ' files are ignored.
-                        My.Computer.FileSystem.DeleteFile(MahlNasbBarnameh & "\Library\" & tozihat & ".xml")
+                        My.Computer.FileSystem.DeleteFile(MahlNasbBarnameh & "\Library\" & NamKetab & ".xml")
                         Try
-                            My.Computer.FileSystem.DeleteFile(MahlNasbBarnameh & "\Library\" & tozihat & ".xml.bmp")
+                            My.Computer.FileSystem.DeleteFile(MahlNasbBarnameh & "\Library\" & NamKetab & ".xml.bmp")
                         Catch ex As Exception
                         End Try
                         Try
-                            My.Computer.FileSystem.DeleteFile(MahlNasbBarnameh & "\Library\Temp\" & tozihat & ".html")
+                            My.Computer.FileSystem.DeleteFile(MahlNasbBarnameh & "\Library\Temp\" & NamKetab & ".html")
                         Catch ex As Exception
                         End Try
                     Catch ex As Exception
@@ -175,25 +175,25 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub mnuPakKardanKetab_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuPakKardanKetab.Click
-        Dim tozihat As String
-        Dim dkmes As Integer
+        Dim NamKetab As String
+        Dim Javab As Integer
         If lstViewKetabkhaneh.SelectedIndices.Count <= 0 Then
             Exit Sub
         End If
-        tozihat = lstViewKetabkhaneh.SelectedItems(0).Tag
-        dkmes = MessageBox.Show("آیا می خواهید کتاب " & lstViewKetabkhaneh.SelectedItems(0).Text & " را پاک کنید؟", "توجه", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
-        If dkmes = vbYes Then
+        NamKetab = lstViewKetabkhaneh.SelectedItems(0).Tag
+        Javab = MessageBox.Show("آیا می خواهید کتاب " & lstViewKetabkhaneh.SelectedItems(0).Text & " را پاک کنید؟", "توجه", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
+        If Javab = vbYes Then
             ' Same steps as the Delete key in lstViewKetabkhaneh_KeyDown. Unchecking triggers the
             ' slot rewrite before the files are deleted.
             lstViewKetabkhaneh.SelectedItems(0).Checked = False
             Try
-                My.Computer.FileSystem.DeleteFile(MahlNasbBarnameh & "\Library\" & tozihat & ".xml")
+                My.Computer.FileSystem.DeleteFile(MahlNasbBarnameh & "\Library\" & NamKetab & ".xml")
                 Try
-                    My.Computer.FileSystem.DeleteFile(MahlNasbBarnameh & "\Library\" & tozihat & ".xml.bmp")
+                    My.Computer.FileSystem.DeleteFile(MahlNasbBarnameh & "\Library\" & NamKetab & ".xml.bmp")
                 Catch ex As Exception
                 End Try
                 Try
-                    My.Computer.FileSystem.DeleteFile(MahlNasbBarnameh & "\Library\Temp\" & tozihat & ".html")
+                    My.Computer.FileSystem.DeleteFile(MahlNasbBarnameh & "\Library\Temp\" & NamKetab & ".html")
                 Catch ex As Exception
                 End Try
             Catch ex As Exception
@@ -309,7 +309,7 @@ Partial Public Class frmMain
                 Case "123"
                     hotkey = hotkey & "F12"
                 Case Else
-                    hotkey = hotkey & Chr(hotTemp).ToString
+                    hotkey = hotkey & Chr(hotTemp)
             End Select
             txtHotKey.Text = hotkey
         End If
@@ -379,7 +379,7 @@ Partial Public Class frmMain
                     Case "123"
                         hotkey = hotkey & "F12"
                     Case Else
-                        hotkey = hotkey & Chr(hotTemp).ToString
+                        hotkey = hotkey & Chr(hotTemp)
                 End Select
                 txtHotKey.Text = hotkey
             End If
@@ -406,7 +406,7 @@ Partial Public Class frmMain
         Dim tool, arz As Double
         ' Looks up the coordinates by the city's index in the list, so the order of the combo
         ' items must match the order coord expects.
-        ShahrOwghtSharee.coord((cmbShahr.SelectedIndex), tool, arz)
+        ShahrOwghtSharee.coord(cmbShahr.SelectedIndex, tool, arz)
         txtArz.Text = arz
         txtTool.Text = tool
         ' For this custom-city entry, the coordinates come from separate settings, and the fields
@@ -421,8 +421,5 @@ Partial Public Class frmMain
             txtArz.Enabled = False
         End If
     End Sub
-
-#Region "imports for components"
-#End Region
 
 End Class

@@ -2,11 +2,6 @@ Imports System.Globalization
 
 Partial Public Class frmMain
 
-#Region "Variables"
-
-#End Region
-
-
 #Region "Events"
 
 
@@ -22,9 +17,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub btnVorodSeda_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnVorodSeda.Click
-        Dim FileD As OpenFileDialog = OpenFileDialogAzan
-        If FileD.ShowDialog() = DialogResult.OK Then
-            Me.txtFileAzan.Text = FileD.FileName
+        If OpenFileDialogAzan.ShowDialog() = DialogResult.OK Then
+            Me.txtFileAzan.Text = OpenFileDialogAzan.FileName
         End If
     End Sub
 
@@ -34,18 +28,18 @@ Partial Public Class frmMain
         If cmbShahr.Items.Contains(cmbShahr.Text) Then
             If cmbShahr.Text = "شهر من" Then
                 Dim OwghatSharee As New clsOvghatSharee
-                Dim _1T_Fajr As String = Nothing
-                Dim _1T_Toloo_Aftab As String = Nothing
-                Dim _1T_Zohr As String = Nothing
-                Dim _1T_Ghoroob_Aftab As String = Nothing
-                Dim _1T_Maghreb As String = Nothing
+                Dim Fajr As String = Nothing
+                Dim TolooAftab As String = Nothing
+                Dim Zohr As String = Nothing
+                Dim GhoroobAftab As String = Nothing
+                Dim Maghreb As String = Nothing
 
                 Try
                     ' For the custom-city entry, the prayer times are computed once as a trial and
                     ' the results are discarded. Any exception, such as CSng failing on text that
                     ' is not a number in the current culture, shows a message and exits before any
                     ' setting is written.
-                    OwghatSharee.ProcessALL(1, 1, CSng(txtTool.Text), CSng(txtArz.Text), _1T_Fajr, _1T_Toloo_Aftab, _1T_Zohr, _1T_Ghoroob_Aftab, _1T_Maghreb)
+                    OwghatSharee.ProcessALL(1, 1, CSng(txtTool.Text), CSng(txtArz.Text), Fajr, TolooAftab, Zohr, GhoroobAftab, Maghreb)
                 Catch ex As Exception
                     MessageBox.Show("لطفا طول و عرض جغرافیایی را به درستی وارد کنید", "توجه", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
                     Exit Sub
