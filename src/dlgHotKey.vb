@@ -60,8 +60,6 @@ Public Class dlgHotKey
         ' Always true here, since a key code was appended above.
         If Str <> Nothing Then
             Dim Modifiers As Integer = 0
-            Dim Key As String = Nothing
-            Dim obj As Keys
 
             ' Modifier flags are summed as Ctrl 2, Shift 4 and Alt 1, so Ctrl+Alt gives 3.
             If InStr(Str, "^") <> 0 Then Modifiers += 2
@@ -70,8 +68,7 @@ Public Class dlgHotKey
             Str = Replace(Str, "^", "")
             Str = Replace(Str, "+", "")
             Str = Replace(Str, "%", "")
-            obj = CInt(Str)
-            frmSysTray.SC.Register(0, Modifiers, obj)
+            frmSysTray.SC.Register(0, Modifiers, CInt(Str))
         End If
         Me.Close()
     End Sub
@@ -127,7 +124,7 @@ Public Class dlgHotKey
                 cboKeys.Text = "F12"
             Case Else
                 ' Reverses the Asc used when saving, so "65" selects "A".
-                cboKeys.Text = Chr(CInt(MyStr)).ToString
+                cboKeys.Text = Chr(CInt(MyStr))
         End Select
 
     End Sub

@@ -11,14 +11,14 @@ Public Class frmOwghatSharee
 
     Private Pakhsh As Boolean = False
     Private Sub FormOnTaskbar()
-        Dim Left, Top As Long
+        Dim xscreen, yscreen As Integer
         ' WorkingArea excludes the taskbar; the form sits 7 pixels inside its bottom-right corner,
-        ' e.g. Right 1366, Width 271 gives Left 1088.
-        Left = My.Computer.Screen.WorkingArea.Right - Me.Width - 7
+        ' e.g. Right 1366, Width 271 gives x 1088.
+        xscreen = My.Computer.Screen.WorkingArea.Right - Me.Width - 7
 
-        Top = My.Computer.Screen.WorkingArea.Bottom - Me.Height - 7
+        yscreen = My.Computer.Screen.WorkingArea.Bottom - Me.Height - 7
 
-        Me.Location = New System.Drawing.Point(CInt(Left), CInt(Top))
+        Me.Location = New System.Drawing.Point(xscreen, yscreen)
     End Sub
 
     Private Sub frmOwghatSharee_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

@@ -53,7 +53,7 @@ Public Class frmPayam
         ToPay = Split(Msg, "|")
         ToPayDate = Split(ToPay(0), "-")
 
-        Dim LI, LI1, LI2, LI3, LI4 As ListViewItem
+        Dim LI As ListViewItem
         ' The second dash part of the key picks the repeat label. Any value other than "0" to "4"
         ' adds no item, and a key without a dash throws.
         Select Case ToPayDate(1)
@@ -62,21 +62,21 @@ Public Class frmPayam
                 LI.Tag = Msg
                 Me.lstvPayam.Items.Add(LI)
             Case "1"
-                LI1 = New ListViewItem(ToPay(1) & "-روزانه")
-                LI1.Tag = Msg
-                Me.lstvPayam.Items.Add(LI1)
+                LI = New ListViewItem(ToPay(1) & "-روزانه")
+                LI.Tag = Msg
+                Me.lstvPayam.Items.Add(LI)
             Case "2"
-                LI2 = New ListViewItem(ToPay(1) & "-هفتگی")
-                LI2.Tag = Msg
-                Me.lstvPayam.Items.Add(LI2)
+                LI = New ListViewItem(ToPay(1) & "-هفتگی")
+                LI.Tag = Msg
+                Me.lstvPayam.Items.Add(LI)
             Case "3"
-                LI3 = New ListViewItem(ToPay(1) & "-ماهانه")
-                LI3.Tag = Msg
-                Me.lstvPayam.Items.Add(LI3)
+                LI = New ListViewItem(ToPay(1) & "-ماهانه")
+                LI.Tag = Msg
+                Me.lstvPayam.Items.Add(LI)
             Case "4"
-                LI4 = New ListViewItem(ToPay(1) & "-سالانه")
-                LI4.Tag = Msg
-                Me.lstvPayam.Items.Add(LI4)
+                LI = New ListViewItem(ToPay(1) & "-سالانه")
+                LI.Tag = Msg
+                Me.lstvPayam.Items.Add(LI)
         End Select
         ToPay = Nothing
         ToPayDate = Nothing
